@@ -1,0 +1,16 @@
+<?xml version="1.0"?>
+<!-- Copies the merged document as it is, with its items sorted by FileAs. -->
+<xsl:stylesheet version="1.0" xmlns:xsl="http://www.w3.org/1999/XSL/Transform">
+  <xsl:template match="@*|node()">
+    <xsl:copy>
+      <xsl:apply-templates select="@*|node()"/>
+    </xsl:copy>
+  </xsl:template>
+  <xsl:template match="Contacts">
+    <xsl:copy>
+      <xsl:apply-templates select="Contact">
+        <xsl:sort select="FileAs"/>
+      </xsl:apply-templates>
+    </xsl:copy>
+  </xsl:template>
+</xsl:stylesheet>
