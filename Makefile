@@ -16,6 +16,6 @@ test: build
 	  awk '{ print $$1 - $$2 - $$3 " passed, " $$2 + $$3 " failed" }'; exit $$status
 
 start: build
-	cd $(START) && mono Start.exe $(MAILBOX)
+	mono $(START)/Start.exe $(if $(MAILBOX),$(abspath $(MAILBOX)))
 
 .PHONY: build test start

@@ -292,7 +292,7 @@ Module Globals
     ''' QLErrMsg, so the exception does not reach Outlook.
     ''' </summary>
     Public Sub gcbbQLButton_Click( _
-      ByVal Ctrl As Office.CommandBarButton, ByRef CancelDefault As Boolean)
+      ByVal Ctrl As Office.CommandBarButton, ByRef CancelDefault As Boolean) Handles gcbbQLButton.Click
 
         Dim oQLSettings As QLSettings = New QLSettings
 
@@ -318,7 +318,7 @@ Module Globals
     ''' Handles an explorer closing. Outlook objects are released only when no explorer or inspector
     ''' window remains, and UnInitHandler's own flag stops a second release.
     ''' </summary>
-    Private Sub golExplorer_Close()
+    Private Sub golExplorer_Close() Handles golExplorer.Close
         QLTraceEnter("golExplorer_Close")
 
         Try

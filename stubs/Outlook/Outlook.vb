@@ -108,7 +108,8 @@ Namespace Microsoft.Office.Interop.Outlook
 
         ''' <summary>
         ''' Host side: shows the explorer's window with its Standard toolbar, a button for each visible
-        ''' control that was added (its face and tooltip), until the user closes it.
+        ''' control that was added (its face and tooltip; one without a face shows its tooltip as its
+        ''' text), until the user closes it.
         ''' </summary>
         Public Sub Display()
             Dim frmWindow As New Windows.Forms.Form With {.Text = "Outlook (stand-in)", .Width = 640, .Height = 400}
@@ -116,7 +117,8 @@ Namespace Microsoft.Office.Interop.Outlook
             For Each cbbButton As Microsoft.Office.Core.CommandBarButton In CommandBars.Item("Standard").Controls
                 If cbbButton.Visible Then
                     tsStandard.Items.Add(New Windows.Forms.ToolStripButton(Nothing, cbbButton.Face, Sub() cbbButton.Execute()) With {
-                        .ToolTipText = cbbButton.TooltipText, .DisplayStyle = Windows.Forms.ToolStripItemDisplayStyle.Image})
+                        .ToolTipText = cbbButton.TooltipText, .Text = If(cbbButton.Face Is Nothing, cbbButton.TooltipText, ""),
+                        .DisplayStyle = If(cbbButton.Face Is Nothing, Windows.Forms.ToolStripItemDisplayStyle.Text, Windows.Forms.ToolStripItemDisplayStyle.Image)})
                 End If
             Next
             frmWindow.Controls.Add(tsStandard)
@@ -188,7 +190,7 @@ Namespace Microsoft.Office.Interop.Outlook
             Return fldFolder
         End Function
 
-        Friend Shared Function Hash(ByVal strText As String) As String
+        Public Shared Function Hash(ByVal strText As String) As String
             Using md5 As Security.Cryptography.MD5 = Security.Cryptography.MD5.Create()
                 Return BitConverter.ToString(md5.ComputeHash(Text.Encoding.UTF8.GetBytes(strText))).Replace("-", "")
             End Using
@@ -495,9 +497,9 @@ Namespace Microsoft.Office.Core
 
         Public Event Click(ByVal Ctrl As CommandBarButton, ByRef CancelDefault As Boolean)
 
+        ''' <summary>Mono's clipboard holds no pictures, so under Mono the button stays without a face.</summary>
         Public Sub PasteFace()
             Face = Windows.Forms.Clipboard.GetImage()
-            If Face Is Nothing Then Throw New COMException("The clipboard holds no picture.")
         End Sub
 
         ''' <summary>Runs the button's action, as a click on it does.</summary>
