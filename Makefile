@@ -10,7 +10,7 @@ build:
 	for d in $(TESTS) $(START); do gcc -shared -fPIC -o $$d/libQLUtil.so stubs/QLUtil/QLUtil.c || exit 1; done
 
 test: build
-	xvfb-run -a mono $(XUNIT) $(TESTS)/SyviTor.Tests.dll -parallel none | tee $(TESTS)/results.txt; \
+	xvfb-run -a mono $(XUNIT) $(TESTS)/SyviTor.Tests.dll -parallel none -noshadow | tee $(TESTS)/results.txt; \
 	  status=$${PIPESTATUS[0]}; \
 	  sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\).*/\1 \2 \3/p' $(TESTS)/results.txt | \
 	  awk '{ print $$1 - $$2 - $$3 " passed, " $$2 + $$3 " failed" }'; exit $$status

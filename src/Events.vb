@@ -608,7 +608,7 @@ Module Events
                         ' The sort reads CalMerge.Xml and writes Calendar.xml. Windows file names
                         ' are case-insensitive, so this is the same snapshot the change handler
                         ' opens as Calendar.XML.
-                        trnXform.Transform(gstrTempSyviTorDir & "\CalMerge.Xml", gstrTempSyviTorDir & "\Calendar.xml")
+                        trnXform.Transform(gstrTempSyviTorDir & "\CalMerge.XML", gstrTempSyviTorDir & "\Calendar.XML")
 
                         ' randomize
                         Call QLWriteXML(gblnUseEncryption, True, False, False)
@@ -689,7 +689,7 @@ Module Events
 
                     ' sort it!
                     trnXform.Load(gstrQLHomeDir & "\XSL\ConSort.xsl")
-                    trnXform.Transform(gstrTempSyviTorDir & "\ConMerge.Xml", gstrTempSyviTorDir & "\Contacts.xml")
+                    trnXform.Transform(gstrTempSyviTorDir & "\ConMerge.XML", gstrTempSyviTorDir & "\Contacts.XML")
 
                     ' randomize
                     Call QLWriteXML(gblnUseEncryption, False, True, False)
@@ -779,7 +779,7 @@ Module Events
 
                         ' Let's sort it
                         trnXform.Load(gstrQLHomeDir & "\XSL\TskSort.xsl")
-                        trnXform.Transform(gstrTempSyviTorDir & "\TskMerge.Xml", gstrTempSyviTorDir & "\Tasks.xml")
+                        trnXform.Transform(gstrTempSyviTorDir & "\TskMerge.XML", gstrTempSyviTorDir & "\Tasks.XML")
 
                         ' randomize
                         Call QLWriteXML(gblnUseEncryption, False, False, True)

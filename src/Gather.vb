@@ -34,8 +34,12 @@ Module Gather
             Dim thdShowProgressDlgStart As New Threading.ThreadStart(AddressOf Gather.QLShowProgressDlg)
             ' The progress thread is started first because the gather thread and the per-folder
             ' routines write to gdlgProgress, which QLShowProgressDlg creates.
+            gdlgProgress = Nothing
             gthrProgressThread = New System.Threading.Thread(thdShowProgressDlgStart)
             gthrProgressThread.Start()
+            Do Until gdlgProgress IsNot Nothing AndAlso gdlgProgress.IsHandleCreated
+                System.Threading.Thread.Sleep(10)
+            Loop
 
             'start gather thread
             Dim thdGatherAllDataStart As New Threading.ThreadStart(AddressOf Gather.QLGatherAllData)

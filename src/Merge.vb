@@ -31,13 +31,13 @@ Module Merge
             ' before this point. The path differs from the writer's only in letter case, which
             ' Windows paths ignore.
             xsltTask.Load(gstrQLHomeDir & "\XSL\CalSort.xsl")
-            xsltTask.Transform(gstrTempSyviTorDir & "\CalMerge.Xml", gstrTempSyviTorDir & "\Calendar.xml")
+            xsltTask.Transform(gstrTempSyviTorDir & "\CalMerge.XML", gstrTempSyviTorDir & "\Calendar.XML")
 
             xsltTask.Load(gstrQLHomeDir & "\XSL\ConSort.xsl")
-            xsltTask.Transform(gstrTempSyviTorDir & "\ConMerge.Xml", gstrTempSyviTorDir & "\Contacts.xml")
+            xsltTask.Transform(gstrTempSyviTorDir & "\ConMerge.XML", gstrTempSyviTorDir & "\Contacts.XML")
 
             xsltTask.Load(gstrQLHomeDir & "\XSL\TskSort.xsl")
-            xsltTask.Transform(gstrTempSyviTorDir & "\TskMerge.Xml", gstrTempSyviTorDir & "\Tasks.xml")
+            xsltTask.Transform(gstrTempSyviTorDir & "\TskMerge.XML", gstrTempSyviTorDir & "\Tasks.XML")
 
         Catch
 
@@ -90,7 +90,7 @@ Module Merge
             xmlwCalTarget.WriteStartElement("Appointments")
 
             intFileCounter = 1
-            strCurrentCalFile = gstrTempSyviTorDir & "\Cal" & intFileCounter & ".xml"
+            strCurrentCalFile = gstrTempSyviTorDir & "\Cal" & intFileCounter & ".XML"
 
             ' Source files are read as a numbered run starting at 1, stopping at the first missing
             ' number. If Cal1, Cal2 and Cal4 exist, Cal4 is never read. If there are no files, the
@@ -129,7 +129,7 @@ Module Merge
                 xmlnrNodeReaderSource.Close()
 
                 intFileCounter += 1
-                strCurrentCalFile = gstrTempSyviTorDir & "\Cal" & intFileCounter & ".xml"
+                strCurrentCalFile = gstrTempSyviTorDir & "\Cal" & intFileCounter & ".XML"
 
             Loop
 
@@ -226,7 +226,7 @@ Module Merge
             xmlwConTarget.WriteStartElement("Contacts")
 
             intFileCounter = 1
-            strCurrentConFile = gstrTempSyviTorDir & "\Con" & intFileCounter & ".xml"
+            strCurrentConFile = gstrTempSyviTorDir & "\Con" & intFileCounter & ".XML"
 
             Do While File.Exists(strCurrentConFile)
 
@@ -253,7 +253,7 @@ Module Merge
                 xmlnrNodeReaderSource.Close()
 
                 intFileCounter += 1
-                strCurrentConFile = gstrTempSyviTorDir & "\Con" & intFileCounter & ".xml"
+                strCurrentConFile = gstrTempSyviTorDir & "\Con" & intFileCounter & ".XML"
 
             Loop
 
@@ -348,7 +348,7 @@ Module Merge
             xmlwTskTarget.WriteStartElement("Tasks")
 
             intFileCounter = 1
-            strCurrentTskFile = gstrTempSyviTorDir & "\Tsk" & intFileCounter & ".xml"
+            strCurrentTskFile = gstrTempSyviTorDir & "\Tsk" & intFileCounter & ".XML"
 
             Do While File.Exists(strCurrentTskFile)
 
@@ -375,7 +375,7 @@ Module Merge
                 xmlnrNodeReaderSource.Close()
 
                 intFileCounter += 1
-                strCurrentTskFile = gstrTempSyviTorDir & "\Tsk" & intFileCounter & ".xml"
+                strCurrentTskFile = gstrTempSyviTorDir & "\Tsk" & intFileCounter & ".XML"
 
             Loop
 

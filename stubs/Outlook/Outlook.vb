@@ -313,8 +313,11 @@ Namespace Microsoft.Office.Interop.Outlook
         Private Class ValueComparer
             Implements IComparer(Of Object)
 
+            ''' <summary>Outlook stores a date of "none" (1/1/4501) as no value, which sorts first.</summary>
             Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer(Of Object).Compare
-                If TypeOf x Is Date AndAlso TypeOf y Is Date Then Return CDate(x).CompareTo(CDate(y))
+                If TypeOf x Is Date AndAlso TypeOf y Is Date Then
+                    Return If(CDate(x) = #1/1/4501#, Date.MinValue, CDate(x)).CompareTo(If(CDate(y) = #1/1/4501#, Date.MinValue, CDate(y)))
+                End If
                 Return String.Compare(Convert.ToString(x), Convert.ToString(y), StringComparison.CurrentCultureIgnoreCase)
             End Function
         End Class

@@ -156,7 +156,7 @@ Public Class DialogTests
 
         Dim astrPaths() As String = {"\\Archive\2025\Trips", "\\Mailbox - Pat Doe\Calendar"}
         Assert.Equal(astrPaths, Host.UserKey().GetValue("CalendarFolders"))
-        Assert.Equal(astrPaths.Select(Function(strPath) FolderID(nsMapi, strPath)).ToArray(), CType(Host.UserKey().GetValue("CalendarFolderIDs"), String()))
+        Assert.Equal(astrPaths.Select(Function(strPath) Host.FolderID(nsMapi, strPath)).ToArray(), CType(Host.UserKey().GetValue("CalendarFolderIDs"), String()))
         Assert.Equal(astrPaths, gastrCalendarFolders)
     End Sub
 
@@ -180,11 +180,6 @@ Public Class DialogTests
 
         Assert.Equal({"\\Mailbox - Pat Doe\Contacts", "\\Mailbox - Pat Doe\Contacts\Family"}, Host.UserKey().GetValue("ContactsFolders"))
     End Sub
-
-    Friend Shared Function FolderID(ByVal nsMapi As [NameSpace], ByVal strPath As String) As String
-        Dim fldFolder As MAPIFolder = nsMapi.GetFolderFromID([NameSpace].Hash(strPath))
-        Return fldFolder.EntryID & "\" & fldFolder.StoreID
-    End Function
 
     Public Shared ReadOnly Property DataKinds As TheoryData(Of String, String, String, String())
         Get
@@ -224,7 +219,10 @@ Public Class DialogTests
     <Fact>
     Public Sub AdvancedShowsTheModeAndItsOkIsCommittedBySettingsOk()
         Dim olApp As Application = Started()
+        Host.NewCardSlot(False)
+        Dim usGathered As UserStep = Ui.Answer("No")
         Restart(olApp, "Settings", 127 - 16)
+        Ui.Done(usGathered)
 
         InSettings(olApp,
             Sub(dlgSettings)

@@ -11,14 +11,51 @@ Friend Module Host
     Public ReadOnly Log As String = InstalledState.HomeFolder & "\QLook.log"
     Public ReadOnly SampleMailbox As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Mailbox.xml"))
 
-    ''' <summary>Outlook on a mailbox for a user who has no QuickLook settings and no log yet.</summary>
+    ''' <summary>Outlook on a mailbox for a user who has no QuickLook settings, log or data yet.</summary>
     Public Function NewUser(ByVal strMailbox As String) As Application
         InstalledState.PutInPlace()
         Registry.CurrentUser.DeleteSubKeyTree("Software\CYNOTRO\QuickLook", False)
         File.Delete(Log)
+        For Each strData As String In {"\XML", "\XMLSave"}
+            If Directory.Exists(InstalledState.HomeFolder & strData) Then Directory.Delete(InstalledState.HomeFolder & strData, True)
+        Next
         Dim strMailboxFile As String = Path.GetTempFileName()
         File.WriteAllText(strMailboxFile, strMailbox)
         Return New Application(strMailboxFile)
+    End Function
+
+    ''' <summary>A folder's ID as the add-in keeps it: EntryID\StoreID.</summary>
+    Public Function FolderID(ByVal nsMapi As [NameSpace], ByVal strPath As String) As String
+        Dim fldFolder As MAPIFolder = nsMapi.GetFolderFromID([NameSpace].Hash(strPath))
+        Return fldFolder.EntryID & "\" & fldFolder.StoreID
+    End Function
+
+    ''' <summary>Selects a kind's folders in the user's settings, as the folders dialog saves them.</summary>
+    Public Sub SelectFolders(ByVal nsMapi As [NameSpace], ByVal strKind As String, ByVal ParamArray astrPaths() As String)
+        Using rkUser As RegistryKey = UserKey()
+            rkUser.SetValue(strKind & "Folders", astrPaths)
+            rkUser.SetValue(strKind & "FolderIDs", astrPaths.Select(Function(strPath) FolderID(nsMapi, strPath)).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>A new working folder (where the card's library looks), with a prepared card E: in it or none.</summary>
+    Public Function NewCardSlot(ByVal blnWithCard As Boolean) As String
+        Dim strSlot As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(strSlot)
+        If blnWithCard Then Directory.CreateDirectory(Path.Combine(strSlot, "E:", "QLook"))
+        Environment.CurrentDirectory = strSlot
+        Return Path.Combine(strSlot, "E:", "QLook")
+    End Function
+
+    ''' <summary>A file from the card, decrypted with the cipher of the card library's stand-in.</summary>
+    Public Function FromCard(ByVal strFile As String) As Xml.XmlDocument
+        Dim abData() As Byte = File.ReadAllBytes(strFile)
+        For intByte As Integer = 0 To abData.Length - 1
+            abData(intByte) = abData(intByte) Xor CByte((intByte * 31 + 165) And 255)
+        Next
+        Dim xdCard As New Xml.XmlDocument
+        xdCard.Load(New MemoryStream(abData))
+        Return xdCard
     End Function
 
     Public Function UserKey() As RegistryKey

@@ -1,0 +1,208 @@
+Imports System.IO
+Imports System.Xml
+Imports Microsoft.Office.Interop.Outlook
+Imports Application = Microsoft.Office.Interop.Outlook.Application
+Imports SyviTor
+Imports Xunit
+
+''' <summary>Collect Now, the gather at start-up, Erase Now and Init CF, with the card in a working folder.</summary>
+Public Class CollectTests
+
+    Private Shared s_Custom As Array
+    Private Const Mailbox As String = "\\Mailbox - Pat Doe\"
+
+    ''' <summary>Outlook started with two calendar folders and masks of a few fields each chosen.</summary>
+    Private Shared Function Started(ByVal intSettings As Integer) As Application
+        Dim olApp As Application = Host.NewUser(Host.SampleMailbox)
+        Start.Connect(olApp)
+        Dim nsMapi As [NameSpace] = olApp.GetNamespace("MAPI")
+        Host.SelectFolders(nsMapi, "Calendar", Mailbox & "Calendar", Mailbox & "Projects")
+        Using rkUser As Microsoft.Win32.RegistryKey = Host.UserKey()
+            rkUser.SetValue("Settings", intSettings)
+            rkUser.SetValue("CalendarData", 1 + 2)
+            rkUser.SetValue("ContactsData", 1)
+            rkUser.SetValue("TasksData", 1 + 2 + 8)
+        End Using
+        Start.Connect(olApp).OnStartupComplete(s_Custom)
+        Return olApp
+    End Function
+
+    ''' <summary>What the settings dialog's Collect Now does; returns the message the run ends with.</summary>
+    Private Shared Function CollectNow(ByVal strAnswer As String) As String
+        Dim usEnd As UserStep = Ui.Answer(strAnswer)
+        gblnShowProgress = True
+        QLStartGatherThreads()
+        Ui.Done(usEnd)
+        Return Ui.Told
+    End Function
+
+    Private Shared Function Texts(ByVal xdData As XmlDocument, ByVal strPath As String) As String()
+        Return xdData.SelectNodes(strPath).Cast(Of XmlNode)().Select(Function(xn) xn.InnerText).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub CollectNowPutsTheSelectedFoldersChosenFieldsMergedSortedAndEncryptedOnTheCard()
+        Dim strCard As String = Host.NewCardSlot(True)
+        Dim olApp As Application = Started(127)
+
+        Assert.Equal("QuickLook has collected your data and written it to the card.", CollectNow("OK"))
+
+        Dim xdCalendar As XmlDocument = Host.FromCard(Path.Combine(strCard, "Calendar.XML"))
+        Assert.Equal({"Dentist", "Team meeting", "Kick-off", "Yoga", "Budget review", "Release"}, Texts(xdCalendar, "/CalendarData/Appointments/Appointment/Subject"))
+        Assert.Equal({"Folder", "StartTime", "Subject"}, xdCalendar.SelectNodes("//Appointment[1]/*").Cast(Of XmlNode)().Select(Function(xn) xn.Name).ToArray())
+        Assert.Equal({"Pat Doe", "Start", "6"}, Texts(xdCalendar, "/CalendarData/User|//StartTimeString|/CalendarData/NumberOfItems"))
+
+        Dim xdContacts As XmlDocument = Host.FromCard(Path.Combine(strCard, "Contacts.XML"))
+        Assert.Equal({"Bell, Ann", "Lee, Sam", "Roe, Kim"}, Texts(xdContacts, "//Contact/FileAs"))
+        Assert.Equal({"Folder", "FullName", "FileAs"}, xdContacts.SelectNodes("//Contact[1]/*").Cast(Of XmlNode)().Select(Function(xn) xn.Name).ToArray())
+        Assert.Equal({"3"}, Texts(xdContacts, "/ContactData/NumberOfItems"))
+
+        Dim xdTasks As XmlDocument = Host.FromCard(Path.Combine(strCard, "Tasks.XML"))
+        Assert.Equal({"Renew passport", "Send report", "Book flights", "Read handbook"}, Texts(xdTasks, "//Task/Subject"))
+        Assert.Equal({"None"}, Texts(xdTasks, "//Task[Subject='Read handbook']/DueDate"))
+        Assert.Empty(Texts(xdTasks, "//Task/Status"))
+        Assert.Equal({"4"}, Texts(xdTasks, "/TaskData/NumberOfItems"))
+    End Sub
+
+    <Fact>
+    Public Sub CollectNowWithoutEncryptionPutsThePlainFilesOnTheCard()
+        Dim strCard As String = Host.NewCardSlot(True)
+        Dim olApp As Application = Started(127 - 64)
+
+        CollectNow("OK")
+
+        For Each strFile As String In {"Calendar.XML", "Contacts.XML", "Tasks.XML"}
+            Assert.Equal(File.ReadAllBytes(InstalledState.HomeFolder.Replace("\", "/") & "/XML/" & strFile), File.ReadAllBytes(Path.Combine(strCard, strFile)))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub AnUnreachableFolderOrNoCardIsLoggedAndEndsWithTheMessageThatOffersTheLog()
+        Host.NewCardSlot(True)
+        Dim olApp As Application = Started(127)
+        Host.UserKey().SetValue("TasksFolders", {Mailbox & "Gone"})
+        Host.UserKey().SetValue("TasksFolderIDs", {"0BAD\0BAD"})
+        Start.Connect(olApp)
+
+        Assert.Equal("QuickLook met errors while collecting data. Do you want to view the log file?", CollectNow("No"))
+        Assert.Contains("The folder \\Mailbox - Pat Doe\Gone is not available", File.ReadAllText(Host.Log))
+
+        Host.NewCardSlot(False)
+        Assert.Equal("QuickLook met errors while collecting data. Do you want to view the log file?", CollectNow("No"))
+        Assert.Contains("No CompactFlash card was found. The data was not written.", File.ReadAllText(Host.Log))
+    End Sub
+
+    ''' <summary>
+    ''' An item that the gather meets mid-folder and that holds it there until the test lets go: a
+    ''' conflict item, which the add-in reads late-bound.
+    ''' </summary>
+    Public Class HeldConflict
+        Inherits OutlookItem
+        Public Shared ReadOnly Reached As New Threading.ManualResetEvent(False)
+        Public Property Start As Date = Today.AddDays(1)
+        Public ReadOnly Property IsConflict As Boolean
+            Get
+                Reached.Set()
+                Threading.Thread.Sleep(30000)
+                Return False
+            End Get
+        End Property
+    End Class
+
+    <Fact>
+    Public Sub ProgressShowsTheFolderAndOverallStepsAndItsCancelStopsTheGatherAndPutsThePreviousDataBack()
+        Host.NewCardSlot(True)
+        Dim olApp As Application = Host.NewUser(Host.SampleMailbox)
+        Start.Connect(olApp)
+        Host.SelectFolders(olApp.GetNamespace("MAPI"), "Calendar", Mailbox & "Projects")
+        olApp.GetNamespace("MAPI").GetFolderFromID([NameSpace].Hash(Mailbox & "Projects")).Items.Add(New HeldConflict)
+        Dim strData As String = InstalledState.HomeFolder & "\XML"
+        Directory.CreateDirectory(strData)
+        File.WriteAllText(strData & "\Calendar.XML", "previous run")
+        Start.Connect(olApp).OnStartupComplete(s_Custom)
+
+        Dim usProgress As UserStep = Ui.OnWindow(Of QLProgress)(
+            Sub(dlgProgress)
+                Assert.Equal("Collecting calendar data...", dlgProgress.lblOverall.Text)
+                Assert.Equal(Mailbox & "Projects", dlgProgress.lblFolder.Text)
+                Assert.Equal(4 + 3, dlgProgress.pbOverall.Maximum)
+                Assert.Equal(2, dlgProgress.pbOverall.Value)
+                dlgProgress.btnCancel.PerformClick()
+            End Sub, fnReady:=Function(dlgProgress) HeldConflict.Reached.WaitOne(0))
+        gblnShowProgress = True
+        QLStartGatherThreads()
+        Ui.Done(usProgress)
+
+        Assert.True(gthrWaitThread.Join(10000))
+        Assert.False(gthrGatherThread.IsAlive)
+        Assert.Equal("previous run", File.ReadAllText(strData & "\Calendar.XML"))
+        Assert.False(File.Exists(Path.Combine("E:", "QLook", "Calendar.XML")))
+    End Sub
+
+    <Fact>
+    Public Sub StartUpGathersInStartupModeAndNotInManualMode()
+        Dim strCard As String = Host.NewCardSlot(True)
+        Dim usEnd As UserStep = Ui.Answer("OK")
+        Started(127 - 16)
+        Ui.Done(usEnd)
+        Assert.Equal("QuickLook has collected your data and written it to the card.", Ui.Told)
+        Assert.True(File.Exists(Path.Combine(strCard, "Tasks.XML")))
+
+        strCard = Host.NewCardSlot(True)
+        Started(127)
+        Assert.False(File.Exists(Path.Combine(strCard, "Tasks.XML")))
+        Assert.DoesNotContain("Starting data collection.", File.ReadAllText(Host.Log))
+    End Sub
+
+    Private Shared Sub EraseNow(ByVal olApp As Application, ByVal strAnswer As String)
+        Dim usSettings As UserStep = Ui.OnWindow(Of QLSettings)(
+            Sub(dlgSettings)
+                Dim usSure As UserStep = Ui.Answer(strAnswer)
+                dlgSettings.btnEraseNow.PerformClick()
+                Ui.Done(usSure)
+                dlgSettings.btnCancel.PerformClick()
+            End Sub)
+        olApp.ActiveExplorer().CommandBars.Item("Standard").FindControl(Tag:="IXVEVO QuickLook CommandBarButton").Execute()
+        Ui.Done(usSettings)
+    End Sub
+
+    <Fact>
+    Public Sub EraseNowLeavesTheFilesAfterNoAndSaysWhenThereIsNoCard()
+        Dim strCard As String = Host.NewCardSlot(True)
+        Dim olApp As Application = Started(127)
+        CollectNow("OK")
+
+        EraseNow(olApp, "No")
+        Assert.Equal(3, Directory.GetFiles(strCard).Length)
+
+        Host.NewCardSlot(False)
+        Dim usNoCard As UserStep = Ui.Answer("OK")
+        EraseNow(olApp, "Yes")
+        Ui.Done(usNoCard)
+        Assert.Equal("No CompactFlash card was found. Nothing was erased.", Ui.Told)
+    End Sub
+
+    <Fact>
+    Public Sub InitCFPreparesTheCard()
+        Dim strCard As String = Host.NewCardSlot(True)
+        Directory.Delete(strCard)
+        Dim olApp As Application = Started(127)
+
+        Dim usSettings As UserStep = Ui.OnWindow(Of QLSettings)(
+            Sub(dlgSettings)
+                Dim usAdvanced As UserStep = Ui.OnWindow(Of QLAdvanced)(
+                    Sub(dlgAdvanced)
+                        dlgAdvanced.btnInitCF.PerformClick()
+                        dlgAdvanced.btnCancel.PerformClick()
+                    End Sub)
+                dlgSettings.btnAdvanced.PerformClick()
+                Ui.Done(usAdvanced)
+                dlgSettings.btnCancel.PerformClick()
+            End Sub)
+        olApp.ActiveExplorer().CommandBars.Item("Standard").FindControl(Tag:="IXVEVO QuickLook CommandBarButton").Execute()
+        Ui.Done(usSettings)
+
+        Assert.True(Directory.Exists(strCard))
+    End Sub
+
+End Class
