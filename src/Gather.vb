@@ -37,7 +37,7 @@ Module Gather
             gdlgProgress = Nothing
             gthrProgressThread = New System.Threading.Thread(thdShowProgressDlgStart)
             gthrProgressThread.Start()
-            Do Until gdlgProgress IsNot Nothing AndAlso gdlgProgress.IsHandleCreated
+            Do While gdlgProgress Is Nothing
                 System.Threading.Thread.Sleep(10)
             Loop
 

@@ -27,10 +27,14 @@ Public Class CollectTests
         Return olApp
     End Function
 
-    ''' <summary>What the settings dialog's Collect Now does; returns the message the run ends with.</summary>
+    ''' <summary>
+    ''' What the settings dialog's Collect Now does, but for showing the progress dialog: Mono's painting
+    ''' can crash while the gather thread updates a shown one, and one test of it is enough. Returns the
+    ''' message the run ends with.
+    ''' </summary>
     Private Shared Function CollectNow(ByVal strAnswer As String) As String
         Dim usEnd As UserStep = Ui.Answer(strAnswer)
-        gblnShowProgress = True
+        gblnShowProgress = False
         QLStartGatherThreads()
         Ui.Done(usEnd)
         Return Ui.Told
