@@ -37,7 +37,7 @@ Module Gather
             gdlgProgress = Nothing
             gthrProgressThread = New System.Threading.Thread(thdShowProgressDlgStart)
             gthrProgressThread.Start()
-            Do While gdlgProgress Is Nothing
+            Do While gdlgProgress Is Nothing OrElse (gblnShowProgress AndAlso Not gdlgProgress.IsHandleCreated)
                 System.Threading.Thread.Sleep(10)
             Loop
 

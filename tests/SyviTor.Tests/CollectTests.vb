@@ -12,7 +12,7 @@ Public Class CollectTests
     Private Const Mailbox As String = "\\Mailbox - Pat Doe\"
 
     ''' <summary>Outlook started with two calendar folders and masks of a few fields each chosen.</summary>
-    Private Shared Function Started(ByVal intSettings As Integer) As Application
+    Friend Shared Function Started(ByVal intSettings As Integer) As Application
         Dim olApp As Application = Host.NewUser(Host.SampleMailbox)
         Start.Connect(olApp)
         Dim nsMapi As [NameSpace] = olApp.GetNamespace("MAPI")
@@ -40,7 +40,7 @@ Public Class CollectTests
         Return Ui.Told
     End Function
 
-    Private Shared Function Texts(ByVal xdData As XmlDocument, ByVal strPath As String) As String()
+    Friend Shared Function Texts(ByVal xdData As XmlDocument, ByVal strPath As String) As String()
         Return xdData.SelectNodes(strPath).Cast(Of XmlNode)().Select(Function(xn) xn.InnerText).ToArray()
     End Function
 
@@ -103,11 +103,12 @@ Public Class CollectTests
     Public Class HeldConflict
         Inherits OutlookItem
         Public Shared ReadOnly Reached As New Threading.ManualResetEvent(False)
+        Public Shared ReadOnly Release As New Threading.ManualResetEvent(False)
         Public Property Start As Date = Today.AddDays(1)
         Public ReadOnly Property IsConflict As Boolean
             Get
                 Reached.Set()
-                Threading.Thread.Sleep(30000)
+                Release.WaitOne(30000)
                 Return False
             End Get
         End Property
@@ -119,6 +120,8 @@ Public Class CollectTests
         Dim olApp As Application = Host.NewUser(Host.SampleMailbox)
         Start.Connect(olApp)
         Host.SelectFolders(olApp.GetNamespace("MAPI"), "Calendar", Mailbox & "Projects")
+        HeldConflict.Reached.Reset()
+        HeldConflict.Release.Reset()
         olApp.GetNamespace("MAPI").GetFolderFromID([NameSpace].Hash(Mailbox & "Projects")).Items.Add(New HeldConflict)
         Dim strData As String = InstalledState.HomeFolder & "\XML"
         Directory.CreateDirectory(strData)
