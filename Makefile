@@ -1,5 +1,15 @@
 SHELL = /bin/bash
-# make # Mono's Windows Forms are not thread-safe, and the add-in drives its dialogs from several threads:
+# make test: builds everything and runs the tests; make start: the start example (see README.md).
+export MONO_IOMAP = all
+XUNIT = $(HOME)/.nuget/packages/xunit.runner.console/2.9.3/tools/net452/xunit.console.exe
+TESTS = tests/SyviTor.Tests/bin/Debug/net48
+START = stubs/Start/bin/Debug/net48
+
+build:
+	dotnet build tests/SyviTor.Tests/SyviTor.Tests.vbproj -nologo -v:q
+	for d in $(TESTS) $(START); do gcc -shared -fPIC -o $$d/libQLUtil.so stubs/QLUtil/QLUtil.c || exit 1; done
+
+# Mono's Windows Forms are not thread-safe, and the add-in drives its dialogs from several threads:
 # a run now and then dies in Mono's painting or stalls, so a failed run is tried once more.
 test: build
 	for try in 1 2; do \
