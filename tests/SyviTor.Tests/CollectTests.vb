@@ -102,8 +102,8 @@ Public Class CollectTests
     ''' </summary>
     Public Class HeldConflict
         Inherits OutlookItem
-        Public Shared ReadOnly Reached As New Threading.ManualResetEvent(False)
-        Public Shared ReadOnly Release As New Threading.ManualResetEvent(False)
+        Public ReadOnly Reached As New Threading.ManualResetEvent(False)
+        Public ReadOnly Release As New Threading.ManualResetEvent(False)
         Public Property Start As Date = Today.AddDays(1)
         Public ReadOnly Property IsConflict As Boolean
             Get
@@ -120,9 +120,8 @@ Public Class CollectTests
         Dim olApp As Application = Host.NewUser(Host.SampleMailbox)
         Start.Connect(olApp)
         Host.SelectFolders(olApp.GetNamespace("MAPI"), "Calendar", Mailbox & "Projects")
-        HeldConflict.Reached.Reset()
-        HeldConflict.Release.Reset()
-        olApp.GetNamespace("MAPI").GetFolderFromID([NameSpace].Hash(Mailbox & "Projects")).Items.Add(New HeldConflict)
+        Dim hcHeld As New HeldConflict
+        olApp.GetNamespace("MAPI").GetFolderFromID([NameSpace].Hash(Mailbox & "Projects")).Items.Add(hcHeld)
         Dim strData As String = InstalledState.HomeFolder & "\XML"
         Directory.CreateDirectory(strData)
         File.WriteAllText(strData & "\Calendar.XML", "previous run")
@@ -135,7 +134,7 @@ Public Class CollectTests
                 Assert.Equal(4 + 3, dlgProgress.pbOverall.Maximum)
                 Assert.Equal(2, dlgProgress.pbOverall.Value)
                 dlgProgress.btnCancel.PerformClick()
-            End Sub, fnReady:=Function(dlgProgress) HeldConflict.Reached.WaitOne(0))
+            End Sub, fnReady:=Function(dlgProgress) hcHeld.Reached.WaitOne(0))
         gblnShowProgress = True
         QLStartGatherThreads()
         Ui.Done(usProgress)

@@ -121,18 +121,17 @@ Public Class ContinuousTests
         olExplorer.CloseWindow()
         Assert.Equal(intTraced, gQLTraceStack.Count)
 
-        CollectTests.HeldConflict.Reached.Reset()
-        CollectTests.HeldConflict.Release.Reset()
-        Folder(olApp, "Calendar").Items.Add(New CollectTests.HeldConflict)
+        Dim hcHeld As New CollectTests.HeldConflict
+        Folder(olApp, "Calendar").Items.Add(hcHeld)
         gblnShowProgress = False
         QLStartGatherThreads()
-        CollectTests.HeldConflict.Reached.WaitOne(10000)
+        hcHeld.Reached.WaitOne(10000)
         Dim usWarning As UserStep = Ui.Answer("OK")
         Start.Connect(olApp).OnBeginShutdown(s_Custom)
         Ui.Done(usWarning)
         Assert.Equal("QuickLook has not finished collecting data. The data on the card is not complete.", Ui.Told)
         Assert.True(gblnGatherAborted)
-        CollectTests.HeldConflict.Release.Set()
+        hcHeld.Release.Set()
         Assert.True(gthrWaitThread.Join(10000))
     End Sub
 
