@@ -134,7 +134,7 @@ Public Class CollectTests
                 Assert.Equal(4 + 3, dlgProgress.pbOverall.Maximum)
                 Assert.Equal(2, dlgProgress.pbOverall.Value)
                 dlgProgress.btnCancel.PerformClick()
-            End Sub, fnReady:=Function(dlgProgress) hcHeld.Reached.WaitOne(0))
+            End Sub, fnReady:=Function(dlgProgress) dlgProgress Is gdlgProgress AndAlso hcHeld.Reached.WaitOne(0))
         gblnShowProgress = True
         QLStartGatherThreads()
         Ui.Done(usProgress)

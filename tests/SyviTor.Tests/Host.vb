@@ -11,8 +11,13 @@ Friend Module Host
     Public ReadOnly Log As String = InstalledState.HomeFolder & "\QLook.log"
     Public ReadOnly SampleMailbox As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Mailbox.xml"))
 
-    ''' <summary>Outlook on a mailbox for a user who has no QuickLook settings, log or data yet.</summary>
+    ''' <summary>A fresh Outlook on a mailbox for a user who has no QuickLook settings, log or data yet.</summary>
     Public Function NewUser(ByVal strMailbox As String) As Application
+        ' Windows left open by an earlier test (Mono does not always close a dialog from another thread).
+        For Each frmLeft As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().ToArray()
+            frmLeft.BeginInvoke(Sub() frmLeft.Dispose())
+        Next
+        Threading.Thread.Sleep(100)
         InstalledState.PutInPlace()
         Registry.CurrentUser.DeleteSubKeyTree("Software\CYNOTRO\QuickLook", False)
         File.Delete(Log)
