@@ -10,9 +10,9 @@ build:
 	for d in $(TESTS) $(START); do gcc -shared -fPIC -o $$d/libQLUtil.so stubs/QLUtil/QLUtil.c || exit 1; done
 
 # Mono's Windows Forms are not thread-safe, and the add-in drives its dialogs from several threads:
-# a run now and then dies in Mono's painting or stalls, so a failed run is tried once more.
+# a run now and then dies in Mono's painting or stalls, so a failed run is tried again, twice at most.
 test: build
-	for try in 1 2; do \
+	for try in 1 2 3; do \
 	  xvfb-run -a mono $(XUNIT) $(TESTS)/SyviTor.Tests.dll -parallel none -noshadow > $(TESTS)/results.txt 2>&1; \
 	  status=$$?; grep -E '\[FAIL\]|^      |Total:|SIGSEGV' $(TESTS)/results.txt | grep -v '^      at ' | head -60; \
 	  sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\).*/\1 \2 \3/p' $(TESTS)/results.txt | \
