@@ -10,15 +10,21 @@ build:
 	for d in $(TESTS) $(START); do gcc -shared -fPIC -o $$d/libQLUtil.so stubs/QLUtil/QLUtil.c || exit 1; done
 
 # Mono's Windows Forms are not thread-safe, and the add-in drives its dialogs from several threads:
-# a run now and then dies in Mono's painting or stalls, so a failed run is tried again, twice at most.
+# now and then a process dies in Mono's painting or stalls, and what one test leaves running can
+# stall the next. So each test method runs in a process of its own, tried again twice at most.
+
 test: build
-	for try in 1 2 3; do \
-	  xvfb-run -a mono $(XUNIT) $(TESTS)/SyviTor.Tests.dll -parallel none -noshadow > $(TESTS)/results.txt 2>&1; \
-	  status=$$?; grep -E '\[FAIL\]|^      |Total:|SIGSEGV' $(TESTS)/results.txt | grep -v '^      at ' | head -60; \
-	  sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\).*/\1 \2 \3/p' $(TESTS)/results.txt | \
-	    awk '{ print $$1 - $$2 - $$3 " passed, " $$2 + $$3 " failed" }'; \
-	  [ $$status = 0 ] && exit 0; echo "run $$try failed"; \
-	done; exit 1
+	passed=0; failed=0; \
+	for method in $$(sed -n '/<\(Fact\|Theory\)>/,/Public Sub/ s/.*Public Sub \([A-Za-z]*\)(.*/\1/p' tests/SyviTor.Tests/*.vb); do \
+	  for try in 1 2 3; do \
+	    xvfb-run -a mono $(XUNIT) $(TESTS)/SyviTor.Tests.dll -parallel none -noshadow -method "*.$$method" > $(TESTS)/results.txt 2>&1 && break; \
+	    echo "$$method: try $$try failed"; grep -E '\[FAIL\]|^      [^ ]|SIGSEGV' $(TESTS)/results.txt | head -8; \
+	  done; \
+	  read total errors fails <<< "$$(sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\).*/\1 \2 \3/p' $(TESTS)/results.txt)"; \
+	  [ -z "$$total" ] && total=1 errors=1 fails=0; \
+	  passed=$$((passed + total - errors - fails)); failed=$$((failed + errors + fails)); \
+	done; \
+	echo "$$passed passed, $$failed failed"; [ $$failed = 0 ]
 
 start: build
 	mono $(START)/Start.exe $(if $(MAILBOX),$(abspath $(MAILBOX)))
