@@ -161,15 +161,13 @@ Public Class CollectTests
     End Sub
 
     Private Shared Sub EraseNow(ByVal olApp As Application, ByVal strAnswer As String)
-        Dim usSettings As UserStep = Ui.OnWindow(Of QLSettings)(
+        Host.InSettings(olApp,
             Sub(dlgSettings)
                 Dim usSure As UserStep = Ui.Answer(strAnswer)
                 dlgSettings.btnEraseNow.PerformClick()
                 Ui.Done(usSure)
                 dlgSettings.btnCancel.PerformClick()
             End Sub)
-        olApp.ActiveExplorer().CommandBars.Item("Standard").FindControl(Tag:="IXVEVO QuickLook CommandBarButton").Execute()
-        Ui.Done(usSettings)
     End Sub
 
     <Fact>
@@ -194,7 +192,7 @@ Public Class CollectTests
         Directory.Delete(strCard)
         Dim olApp As Application = Started(127)
 
-        Dim usSettings As UserStep = Ui.OnWindow(Of QLSettings)(
+        Host.InSettings(olApp,
             Sub(dlgSettings)
                 Dim usAdvanced As UserStep = Ui.OnWindow(Of QLAdvanced)(
                     Sub(dlgAdvanced)
@@ -205,8 +203,6 @@ Public Class CollectTests
                 Ui.Done(usAdvanced)
                 dlgSettings.btnCancel.PerformClick()
             End Sub)
-        olApp.ActiveExplorer().CommandBars.Item("Standard").FindControl(Tag:="IXVEVO QuickLook CommandBarButton").Execute()
-        Ui.Done(usSettings)
 
         Assert.True(Directory.Exists(strCard))
     End Sub

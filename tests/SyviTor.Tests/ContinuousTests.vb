@@ -89,7 +89,7 @@ Public Class ContinuousTests
         Assert.Null(gcolCalendarItems1)
 
         For Each rbMode As String In {"rbContinuous", "rbManual"}
-            Dim usSettings As UserStep = Ui.OnWindow(Of QLSettings)(
+            Host.InSettings(olApp,
                 Sub(dlgSettings)
                     Dim usAdvanced As UserStep = Ui.OnWindow(Of QLAdvanced)(
                         Sub(dlgAdvanced)
@@ -102,8 +102,6 @@ Public Class ContinuousTests
                     Ui.Done(usAdvanced)
                     dlgSettings.btnOK.PerformClick()
                 End Sub)
-            olApp.ActiveExplorer().CommandBars.Item("Standard").FindControl(Tag:="IXVEVO QuickLook CommandBarButton").Execute()
-            Ui.Done(usSettings)
             Assert.Equal(rbMode = "rbContinuous", gcolCalendarItems1 IsNot Nothing)
         Next
     End Sub

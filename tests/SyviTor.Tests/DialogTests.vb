@@ -23,16 +23,6 @@ Public Class DialogTests
         Start.Connect(olApp).OnStartupComplete(s_Custom)
     End Sub
 
-    Private Shared Function QuickLookButton(ByVal olApp As Application) As CommandBarButton
-        Return olApp.ActiveExplorer().CommandBars.Item("Standard").FindControl(Tag:="IXVEVO QuickLook CommandBarButton")
-    End Function
-
-    Private Shared Sub InSettings(ByVal olApp As Application, ByVal actUser As Action(Of QLSettings))
-        Dim usSettings As UserStep = Ui.OnWindow(actUser)
-        QuickLookButton(olApp).Execute()
-        Ui.Done(usSettings)
-    End Sub
-
     <Fact>
     Public Sub StartAddsOneQuickLookButtonThatASecondStartFindsAgainAndItsClickOpensSettings()
         Dim olApp As Application = Started()
@@ -41,7 +31,7 @@ Public Class DialogTests
         Dim cbbButton As CommandBarButton = olApp.ActiveExplorer().CommandBars.Item("Standard").Controls.Cast(Of CommandBarButton)().Single()
         Assert.Equal("QuickLook Settings", cbbButton.TooltipText)
         Assert.True(cbbButton.Visible)
-        InSettings(olApp, Sub(dlgSettings) dlgSettings.btnCancel.PerformClick())
+        Host.InSettings(olApp, Sub(dlgSettings) dlgSettings.btnCancel.PerformClick())
     End Sub
 
     <Fact>
@@ -50,7 +40,7 @@ Public Class DialogTests
         Restart(olApp, "Settings", 127 - 4)
         Restart(olApp, "CalendarDaysBefore", 12)
 
-        InSettings(olApp,
+        Host.InSettings(olApp,
             Sub(dlgSettings)
                 Assert.True(dlgSettings.ckbEnableQL.Checked)
                 Assert.False(dlgSettings.ckbEnableContacts.Checked)
@@ -75,7 +65,7 @@ Public Class DialogTests
     Public Sub SettingsCancelLeavesTheRegistryAndGlobalsAsTheyWere()
         Dim olApp As Application = Started()
 
-        InSettings(olApp,
+        Host.InSettings(olApp,
             Sub(dlgSettings)
                 dlgSettings.ckbEnableQL.Checked = False
                 dlgSettings.txbTskDaysBefore.Text = "3"
@@ -92,7 +82,7 @@ Public Class DialogTests
     Public Sub DaysBoxesRefuseWhatIsOutsideZeroToThirtyWithTheLimitMessageAndKeepTheFocus()
         Dim olApp As Application = Started()
 
-        InSettings(olApp,
+        Host.InSettings(olApp,
             Sub(dlgSettings)
                 dlgSettings.txbCalDaysBefore.Focus()
                 dlgSettings.txbCalDaysBefore.Text = "31"
@@ -115,7 +105,7 @@ Public Class DialogTests
     Public Sub UntickingEnableGreysTheKindsOutButLeavesEraseNow()
         Dim olApp As Application = Started()
 
-        InSettings(olApp,
+        Host.InSettings(olApp,
             Sub(dlgSettings)
                 dlgSettings.ckbEnableQL.Checked = False
                 Assert.All({dlgSettings.ckbEnableCalendar, dlgSettings.ckbEnableContacts, dlgSettings.ckbEnableTasks,
@@ -133,7 +123,7 @@ Public Class DialogTests
             "<Store Name=""Archive""><Folder Name=""2025"" Type=""olAppointmentItem""><Folder Name=""Trips"" Type=""olAppointmentItem""/></Folder><Folder Name=""Notes"" Type=""olMailItem""/></Store></Mailbox>"))
         Dim nsMapi As [NameSpace] = olApp.GetNamespace("MAPI")
 
-        InSettings(olApp,
+        Host.InSettings(olApp,
             Sub(dlgSettings)
                 Dim usFolders As UserStep = Ui.OnWindow(Of QLSelFolders)(
                     Sub(dlgFolders)
@@ -164,7 +154,7 @@ Public Class DialogTests
     Public Sub SelectFoldersForContactsShowsContactsFoldersWithTheirSubfoldersAndStoresThem()
         Dim olApp As Application = Started()
 
-        InSettings(olApp,
+        Host.InSettings(olApp,
             Sub(dlgSettings)
                 Dim usFolders As UserStep = Ui.OnWindow(Of QLSelFolders)(
                     Sub(dlgFolders)
@@ -197,7 +187,7 @@ Public Class DialogTests
         Dim intEveryOther As Integer = &H555 And ((1 << astrBoxes.Length) - 1)
         Restart(olApp, strMask, intEveryOther)
 
-        InSettings(olApp,
+        Host.InSettings(olApp,
             Sub(dlgSettings)
                 Dim usData As UserStep = Ui.OnWindow(Of Form)(
                     Sub(dlgData)
@@ -224,7 +214,7 @@ Public Class DialogTests
         Restart(olApp, "Settings", 127 - 16)
         Ui.Done(usGathered)
 
-        InSettings(olApp,
+        Host.InSettings(olApp,
             Sub(dlgSettings)
                 Dim usAdvanced As UserStep = Ui.OnWindow(Of QLAdvanced)(
                     Sub(dlgAdvanced)
@@ -247,7 +237,7 @@ Public Class DialogTests
     Public Sub AboutShowsTheInstalledVersion()
         Dim olApp As Application = Started()
 
-        InSettings(olApp,
+        Host.InSettings(olApp,
             Sub(dlgSettings)
                 Dim usAbout As UserStep = Ui.OnWindow(Of QLAbout)(
                     Sub(dlgAbout)

@@ -63,6 +63,13 @@ Friend Module Host
         Return xdCard
     End Function
 
+    ''' <summary>Clicks the QuickLook toolbar button and acts, as a user, on the settings dialog it opens.</summary>
+    Public Sub InSettings(ByVal olApp As Application, ByVal actUser As Action(Of SyviTor.QLSettings))
+        Dim usSettings As UserStep = Ui.OnWindow(actUser)
+        olApp.ActiveExplorer().CommandBars.Item("Standard").FindControl(Tag:="IXVEVO QuickLook CommandBarButton").Execute()
+        Ui.Done(usSettings)
+    End Sub
+
     Public Function UserKey() As RegistryKey
         Return Registry.CurrentUser.OpenSubKey("Software\CYNOTRO\QuickLook", True)
     End Function
