@@ -11,14 +11,20 @@ build:
 
 # Mono's Windows Forms are not thread-safe, and the add-in drives its dialogs from several threads:
 # now and then a process dies in Mono's painting or stalls, and what one test leaves running can
-# stall the next. So each test method runs in a process of its own, tried again twice at most.
+# stall the next. So each test method runs in a process of its own, ended after two minutes, and
+# tried again twice at most.
 
+# The X server is started here rather than by xvfb-run, which waits for ever where SIGUSR1 is ignored.
 test: build
+	Xvfb -displayfd 3 -nolisten tcp -screen 0 1280x1024x24 3> $(TESTS)/display 2> /dev/null & xvfb=$$!; \
+	trap "kill $$xvfb" EXIT; \
+	until [ -s $(TESTS)/display ]; do kill -0 $$xvfb || exit 1; sleep 0.1; done; \
+	export DISPLAY=:$$(cat $(TESTS)/display); \
 	passed=0; failed=0; \
 	for method in $$(sed -n '/<\(Fact\|Theory\)>/,/Public Sub/ s/.*Public Sub \([A-Za-z]*\)(.*/\1/p' tests/SyviTor.Tests/*.vb); do \
 	  for try in 1 2 3; do \
-	    xvfb-run -a mono $(XUNIT) $(TESTS)/SyviTor.Tests.dll -parallel none -noshadow -method "*.$$method" > $(TESTS)/results.txt 2>&1 && break; \
-	    echo "$$method: try $$try failed"; grep -E '\[FAIL\]|^      [^ ]|SIGSEGV' $(TESTS)/results.txt | head -8; \
+	    timeout -k 10 120 mono $(XUNIT) $(TESTS)/SyviTor.Tests.dll -parallel none -noshadow -method "*.$$method" > $(TESTS)/results.txt 2>&1 && break; \
+	    echo "$$method: try $$try failed"; grep -E '\[FAIL\]|^      [^ ]|SIGSEGV' $(TESTS)/results.txt | head -8; tail -c 300 $(TESTS)/results.txt; \
 	  done; \
 	  read total errors fails <<< "$$(sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\).*/\1 \2 \3/p' $(TESTS)/results.txt)"; \
 	  [ -z "$$total" ] && total=1 errors=1 fails=0; \

@@ -197,6 +197,7 @@ Module Gather
             If Not gdlgProgress Is Nothing Then
                 gdlgProgress.m_blnAllowClose = True
                 gdlgProgress.Close()
+                gthrProgressThread.Join()
             End If
 
             ' An exception anywhere above skips this delete, so the saved copy of the earlier run

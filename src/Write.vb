@@ -62,7 +62,7 @@ Module Write
             Else
                 ' For a card at "E:" this gives "E:\QLook"; every target path below is built from
                 ' it.
-                gstrSyviTorDir = gstrCFDriveLetter & "\QLook"
+                gstrSyviTorDir = System.IO.Path.GetFullPath(gstrCFDriveLetter & "\QLook")
                 '------------------------------------------------------------------------------
                 'Disable the Cancel button of the progress dialog
                 '------------------------------------------------------------------------------

@@ -816,7 +816,7 @@ Public Class QLSettings
                     ' file but throws if the QLook folder itself is absent. Any exception ends the
                     ' erase at that point, leaving later files in place, and is reported by
                     ' QLErrMsg.
-                    gstrSyviTorDir = gstrCFDriveLetter + "\QLook"
+                    gstrSyviTorDir = System.IO.Path.GetFullPath(gstrCFDriveLetter + "\QLook")
 
                     ' Delete data files
                     System.IO.File.Delete(gstrSyviTorDir + "\Calendar.XML")

@@ -171,13 +171,15 @@ Public Class CollectTests
     End Sub
 
     <Fact>
-    Public Sub EraseNowLeavesTheFilesAfterNoAndSaysWhenThereIsNoCard()
+    Public Sub EraseNowRemovesTheFilesAfterYesLeavesThemAfterNoAndSaysWhenThereIsNoCard()
         Dim strCard As String = Host.NewCardSlot(True)
         Dim olApp As Application = Started(127)
         CollectNow("OK")
 
         EraseNow(olApp, "No")
         Assert.Equal(3, Directory.GetFiles(strCard).Length)
+        EraseNow(olApp, "Yes")
+        Assert.Empty(Directory.GetFiles(strCard))
 
         Host.NewCardSlot(False)
         Dim usNoCard As UserStep = Ui.Answer("OK")
