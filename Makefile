@@ -16,7 +16,7 @@ build:
 
 # The X server is started here rather than by xvfb-run, which waits for ever where SIGUSR1 is ignored.
 test: build
-	Xvfb -displayfd 3 -nolisten tcp -screen 0 1280x1024x24 3> $(TESTS)/display > /dev/null 2>&1 & xvfb=$$!; \
+	rm -f $(TESTS)/display; Xvfb -displayfd 3 -nolisten tcp -screen 0 1280x1024x24 3> $(TESTS)/display > /dev/null 2>&1 & xvfb=$$!; \
 	trap "kill $$xvfb" EXIT; \
 	until [ -s $(TESTS)/display ]; do kill -0 $$xvfb || exit 1; sleep 0.1; done; \
 	export DISPLAY=:$$(cat $(TESTS)/display); \

@@ -37,7 +37,7 @@ Module Gather
             gdlgProgress = Nothing
             gthrProgressThread = New System.Threading.Thread(thdShowProgressDlgStart)
             gthrProgressThread.Start()
-            Do While gdlgProgress Is Nothing OrElse (gblnShowProgress AndAlso Not gdlgProgress.IsHandleCreated)
+            Do While (gdlgProgress Is Nothing OrElse (gblnShowProgress AndAlso Not gdlgProgress.IsHandleCreated)) AndAlso gthrProgressThread.IsAlive
                 System.Threading.Thread.Sleep(10)
             Loop
 
