@@ -9,7 +9,6 @@ Imports Xunit
 Public Class CollectTests
 
     Private Shared s_Custom As Array
-    Private Const Mailbox As String = "\\Mailbox - Pat Doe\"
 
     ''' <summary>Outlook started with two calendar folders and masks of a few fields each chosen.</summary>
     Friend Shared Function Started(ByVal intSettings As Integer) As Application
@@ -121,7 +120,7 @@ Public Class CollectTests
         Start.Connect(olApp)
         Host.SelectFolders(olApp.GetNamespace("MAPI"), "Calendar", Mailbox & "Projects")
         Dim hcHeld As New HeldConflict
-        olApp.GetNamespace("MAPI").GetFolderFromID([NameSpace].Hash(Mailbox & "Projects")).Items.Add(hcHeld)
+        Folder(olApp, "Projects").Items.Add(hcHeld)
         Dim strData As String = InstalledState.HomeFolder & "\XML"
         Directory.CreateDirectory(strData)
         File.WriteAllText(strData & "\Calendar.XML", "previous run")

@@ -10,7 +10,6 @@ Imports Xunit
 Public Class ContinuousTests
 
     Private Shared s_Custom As Array
-    Private Const Mailbox As String = "\\Mailbox - Pat Doe\"
     Private Const Continuous As Integer = 127 - 32
 
     ''' <summary>Outlook started in continuous mode with a card, once its start-up gather has ended.</summary>
@@ -20,10 +19,6 @@ Public Class ContinuousTests
         Dim olApp As Application = CollectTests.Started(Continuous)
         Ui.Done(usEnd)
         Return olApp
-    End Function
-
-    Private Shared Function Folder(ByVal olApp As Application, ByVal strName As String) As MAPIFolder
-        Return olApp.GetNamespace("MAPI").GetFolderFromID([NameSpace].Hash(Mailbox & strName))
     End Function
 
     Private Shared Function Card(ByVal strCard As String, ByVal strFile As String, ByVal strPath As String) As String()

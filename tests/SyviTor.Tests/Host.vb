@@ -11,6 +11,9 @@ Friend Module Host
     Public ReadOnly Log As String = InstalledState.HomeFolder & "\QLook.log"
     Public ReadOnly SampleMailbox As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Mailbox.xml"))
 
+    ''' <summary>The sample mailbox's store, as its folder paths begin.</summary>
+    Public Const Mailbox As String = "\\Mailbox - Pat Doe\"
+
     ''' <summary>A fresh Outlook on a mailbox for a user who has no QuickLook settings, log or data yet.</summary>
     Public Function NewUser(ByVal strMailbox As String) As Application
         ' Windows left open by an earlier test (Mono does not always close a dialog from another thread).
@@ -27,6 +30,11 @@ Friend Module Host
         Dim strMailboxFile As String = Path.GetTempFileName()
         File.WriteAllText(strMailboxFile, strMailbox)
         Return New Application(strMailboxFile)
+    End Function
+
+    ''' <summary>A folder of the sample mailbox's store, by its path below the store.</summary>
+    Public Function Folder(ByVal olApp As Application, ByVal strName As String) As MAPIFolder
+        Return olApp.GetNamespace("MAPI").GetFolderFromID([NameSpace].Hash(Mailbox & strName))
     End Function
 
     ''' <summary>A folder's ID as the add-in keeps it: EntryID\StoreID.</summary>
