@@ -103,6 +103,8 @@ Namespace Microsoft.Office.Interop.Outlook
         Friend IsOpen As Boolean = True
 
         Public ReadOnly Property CommandBars As New Microsoft.Office.Core.CommandBars
+        ''' <summary>Host side: the explorer's window, which Display shows; Outlook raises item events on its thread.</summary>
+        Public ReadOnly Property Window As New Windows.Forms.Form With {.Text = "Outlook (stand-in)", .Width = 640, .Height = 400}
 
         Public Event Close()
 
@@ -112,7 +114,7 @@ Namespace Microsoft.Office.Interop.Outlook
         ''' text), until the user closes it.
         ''' </summary>
         Public Sub Display()
-            Dim frmWindow As New Windows.Forms.Form With {.Text = "Outlook (stand-in)", .Width = 640, .Height = 400}
+            Dim frmWindow As Windows.Forms.Form = Window
             Dim tsStandard As New Windows.Forms.ToolStrip With {.Name = "Standard"}
             For Each cbbButton As Microsoft.Office.Core.CommandBarButton In CommandBars.Item("Standard").Controls
                 If cbbButton.Visible Then

@@ -18,8 +18,8 @@ Public Module Start
         Dim olApp As New Application(If(astrArgs.Length > 0, astrArgs(0), IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Mailbox.xml")))
         Dim objAddIn As IDTExtensibility2 = Connect(olApp)
         objAddIn.OnStartupComplete(s_Custom)
-        Dim thrTyping As New Threading.Thread(Sub() ReadTypedLines(olApp.GetNamespace("MAPI"))) With {.IsBackground = True}
-        thrTyping.Start()
+        Dim thrTyping As New Threading.Thread(Sub() ReadTypedLines(olApp.GetNamespace("MAPI"), olApp.ActiveExplorer().Window)) With {.IsBackground = True}
+        AddHandler olApp.ActiveExplorer().Window.Shown, Sub() thrTyping.Start()
         olApp.ActiveExplorer().Display()
         objAddIn.OnBeginShutdown(s_Custom)
         objAddIn.OnDisconnection(ext_DisconnectMode.ext_dm_HostShutdown, s_Custom)
@@ -32,30 +32,33 @@ Public Module Start
         Return objAddIn
     End Function
 
-    Private Sub ReadTypedLines(ByVal nsMapi As [NameSpace])
+    ''' <summary>Carries out each typed line on the explorer window's thread, where Outlook raises item events.</summary>
+    Private Sub ReadTypedLines(ByVal nsMapi As [NameSpace], ByVal frmExplorer As Windows.Forms.Form)
         Dim strLine As String = Console.ReadLine()
         Do Until strLine Is Nothing
             Try
-                Dim astrPart() As String = strLine.Split("|"c)
-                Dim itmsFolder As Items = FindFolder(nsMapi.Folders, astrPart(1)).Items
-                Dim itmItem As OutlookItem = Nothing
-                If astrPart(0) = "add" Then
-                    itmItem = CType(Activator.CreateInstance(GetType(OutlookItem).Assembly.GetType(GetType(OutlookItem).Namespace & "." & astrPart(2), True)), OutlookItem)
-                Else
-                    For Each itmCandidate As OutlookItem In itmsFolder
-                        If astrPart(2) = CStr(If(itmCandidate.GetProperty("Subject"), itmCandidate.GetProperty("FullName"))) Then itmItem = itmCandidate
+                frmExplorer.Invoke(Sub()
+                    Dim astrPart() As String = strLine.Split("|"c)
+                    Dim itmsFolder As Items = FindFolder(nsMapi.Folders, astrPart(1)).Items
+                    Dim itmItem As OutlookItem = Nothing
+                    If astrPart(0) = "add" Then
+                        itmItem = CType(Activator.CreateInstance(GetType(OutlookItem).Assembly.GetType(GetType(OutlookItem).Namespace & "." & astrPart(2), True)), OutlookItem)
+                    Else
+                        For Each itmCandidate As OutlookItem In itmsFolder
+                            If astrPart(2) = CStr(If(itmCandidate.GetProperty("Subject"), itmCandidate.GetProperty("FullName"))) Then itmItem = itmCandidate
+                        Next
+                    End If
+                    For Each strSetting As String In astrPart.Skip(3)
+                        itmItem.SetProperty(strSetting.Split("="c)(0), strSetting.Substring(strSetting.IndexOf("="c) + 1))
                     Next
-                End If
-                For Each strSetting As String In astrPart.Skip(3)
-                    itmItem.SetProperty(strSetting.Split("="c)(0), strSetting.Substring(strSetting.IndexOf("="c) + 1))
-                Next
-                Select Case astrPart(0)
-                    Case "add" : itmsFolder.Add(itmItem)
-                    Case "change" : itmItem.Save()
-                    Case "remove" : itmsFolder.Remove(itmsFolder.Cast(Of OutlookItem)().ToList().IndexOf(itmItem) + 1)
-                End Select
+                    Select Case astrPart(0)
+                        Case "add" : itmsFolder.Add(itmItem)
+                        Case "change" : itmItem.Save()
+                        Case "remove" : itmsFolder.Remove(itmsFolder.Cast(Of OutlookItem)().ToList().IndexOf(itmItem) + 1)
+                    End Select
+                End Sub)
             Catch exLine As Exception
-                Console.WriteLine("Not done: " & exLine.Message)
+                Console.WriteLine("Not done: " & exLine.GetBaseException().Message)
             End Try
             strLine = Console.ReadLine()
         Loop
