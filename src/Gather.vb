@@ -94,6 +94,22 @@ Module Gather
 
     End Sub
 
+    'Name: QLOnProgressDlg
+    'Function: to run an update of the progress dialog on the dialog's own thread, which Windows
+    '          does for a call from another thread and Mono does not. Where the dialog has no
+    '          window (never shown, or already closed) the update runs here.
+    'Input: actUpdate - the update
+    Public Sub QLOnProgressDlg(ByVal actUpdate As System.Action)
+        If gdlgProgress.IsHandleCreated Then
+            Try
+                gdlgProgress.Invoke(actUpdate)
+                Exit Sub
+            Catch exClosed As InvalidOperationException When Not gdlgProgress.IsHandleCreated
+            End Try
+        End If
+        actUpdate()
+    End Sub
+
 
 
     'Name: QLGatherAllData
@@ -143,8 +159,10 @@ Module Gather
             'gather calendar data
             If ((gdwSettings And 1) = 1) Then
                 If ((gdwSettings And 2) = 2) Then
-                    gdlgProgress.lblOverall.Text = rmStrings.GetString("QL_PROGRESS_GATHERING_CAL")
-                    gdlgProgress.Refresh()
+                    QLOnProgressDlg(Sub()
+                        gdlgProgress.lblOverall.Text = rmStrings.GetString("QL_PROGRESS_GATHERING_CAL")
+                        gdlgProgress.Refresh()
+                    End Sub)
                     ' Sleep(0) yields the rest of the time slice so the dialog thread can repaint.
                     System.Threading.Thread.Sleep(0)
 
@@ -156,8 +174,10 @@ Module Gather
                 End If
 
                 If ((gdwSettings And 4) = 4) Then
-                    gdlgProgress.lblOverall.Text = rmStrings.GetString("QL_PROGRESS_GATHERING_CON")
-                    gdlgProgress.Refresh()
+                    QLOnProgressDlg(Sub()
+                        gdlgProgress.lblOverall.Text = rmStrings.GetString("QL_PROGRESS_GATHERING_CON")
+                        gdlgProgress.Refresh()
+                    End Sub)
                     System.Threading.Thread.Sleep(0)
 
                     blnContactsDone = True
@@ -165,8 +185,10 @@ Module Gather
                 End If
 
                 If ((gdwSettings And 8) = 8) Then
-                    gdlgProgress.lblOverall.Text = rmStrings.GetString("QL_PROGRESS_GATHERING_TSK")
-                    gdlgProgress.Refresh()
+                    QLOnProgressDlg(Sub()
+                        gdlgProgress.lblOverall.Text = rmStrings.GetString("QL_PROGRESS_GATHERING_TSK")
+                        gdlgProgress.Refresh()
+                    End Sub)
                     System.Threading.Thread.Sleep(0)
 
                     blnTasksDone = True
@@ -174,29 +196,37 @@ Module Gather
                 End If
             End If
 
-            gdlgProgress.lblFolder.Text = ""
-            gdlgProgress.lblOverall.Text = rmStrings.GetString("QL_PROGRESS_GATHER_MERGING")
-            ' pbOverall takes one step per folder and three more: merging, writing and finishing.
-            gdlgProgress.pbOverall.PerformStep()
-            gdlgProgress.Refresh()
+            QLOnProgressDlg(Sub()
+                gdlgProgress.lblFolder.Text = ""
+                gdlgProgress.lblOverall.Text = rmStrings.GetString("QL_PROGRESS_GATHER_MERGING")
+                ' pbOverall takes one step per folder and three more: merging, writing and finishing.
+                gdlgProgress.pbOverall.PerformStep()
+                gdlgProgress.Refresh()
+            End Sub)
             System.Threading.Thread.Sleep(0)
 
             QLMergeXML()
 
-            gdlgProgress.lblOverall.Text = rmStrings.GetString("QL_PROGRESS_GATHER_WRITING")
-            gdlgProgress.pbOverall.PerformStep()
-            gdlgProgress.Refresh()
+            QLOnProgressDlg(Sub()
+                gdlgProgress.lblOverall.Text = rmStrings.GetString("QL_PROGRESS_GATHER_WRITING")
+                gdlgProgress.pbOverall.PerformStep()
+                gdlgProgress.Refresh()
+            End Sub)
             System.Threading.Thread.Sleep(0)
 
             QLWriteXML(gblnUseEncryption, blnCalDone, blnContactsDone, blnTasksDone)
 
-            gdlgProgress.pbOverall.PerformStep()
-            gdlgProgress.Refresh()
+            QLOnProgressDlg(Sub()
+                gdlgProgress.pbOverall.PerformStep()
+                gdlgProgress.Refresh()
+            End Sub)
             System.Threading.Thread.Sleep(0)
 
             If Not gdlgProgress Is Nothing Then
-                gdlgProgress.m_blnAllowClose = True
-                gdlgProgress.Close()
+                QLOnProgressDlg(Sub()
+                    gdlgProgress.m_blnAllowClose = True
+                    gdlgProgress.Close()
+                End Sub)
                 gthrProgressThread.Join()
             End If
 
@@ -288,10 +318,12 @@ Module Gather
                 'get the folder object
                 Try
                     fldSelectedFolder = gnsOutlookNamespace.GetFolderFromID(strFolderStoreID, strFolderEntryID)
-                    gdlgProgress.pbOverall.PerformStep()
-                    gdlgProgress.pbFolder.Value = 1
-                    gdlgProgress.lblFolder.Text = fldSelectedFolder.FolderPath
-                    gdlgProgress.Refresh()
+                    QLOnProgressDlg(Sub()
+                        gdlgProgress.pbOverall.PerformStep()
+                        gdlgProgress.pbFolder.Value = 1
+                        gdlgProgress.lblFolder.Text = fldSelectedFolder.FolderPath
+                        gdlgProgress.Refresh()
+                    End Sub)
                     System.Threading.Thread.Sleep(0)
 
                     'gather data for that folder
@@ -402,8 +434,10 @@ ExitFunction:
             ' This is an estimate of four items per day in the window. For example, 7 days before
             ' and 14 after gives (7 + 14 + 1) * 4 = 88 steps. PerformStep stops at Maximum, so a
             ' busier calendar just fills the bar early.
-            gdlgProgress.pbFolder.Maximum = (gdwCalendarDaysBefore + gdwCalendarDaysAfter + 1) * 4
-            gdlgProgress.pbFolder.Value = 1
+            QLOnProgressDlg(Sub()
+                gdlgProgress.pbFolder.Maximum = (gdwCalendarDaysBefore + gdwCalendarDaysAfter + 1) * 4
+                gdlgProgress.pbFolder.Value = 1
+            End Sub)
             ' Collecting here and every 100 items lets the wrappers of already processed Outlook
             ' items be released during long loops, rather than all at the end.
             System.GC.Collect()
@@ -415,8 +449,10 @@ ExitFunction:
             ' the number of days.
             For Each itmCurrentAppointment In itmRestrictedItems
                 intItem += 1
-                gdlgProgress.pbFolder.PerformStep()
-                gdlgProgress.Refresh()
+                QLOnProgressDlg(Sub()
+                    gdlgProgress.pbFolder.PerformStep()
+                    gdlgProgress.Refresh()
+                End Sub)
                 System.Threading.Thread.Sleep(0)
 
                 'it appears that the items in a conflict folder can only be accessed
@@ -471,7 +507,9 @@ ExitFunction:
                 End If
             Next
 
-            gdlgProgress.pbFolder.Value = gdlgProgress.pbFolder.Maximum
+            QLOnProgressDlg(Sub()
+                gdlgProgress.pbFolder.Value = gdlgProgress.pbFolder.Maximum
+            End Sub)
 
             'write out close tag for calendar and then close the calendar XML file
             xtwXMLOutfile.WriteEndElement()
@@ -758,13 +796,17 @@ ExitFunction:
             intIndex = itmFolderItems.Count
             ' The next line sets Value to 1, which would throw if Maximum were 0 for an empty
             ' folder. For example, a count of 0 gives Maximum 1.
-            gdlgProgress.pbFolder.Maximum = Math.Max(intIndex, 1)
-            gdlgProgress.pbFolder.Value = 1
+            QLOnProgressDlg(Sub()
+                gdlgProgress.pbFolder.Maximum = Math.Max(intIndex, 1)
+                gdlgProgress.pbFolder.Value = 1
+            End Sub)
             System.GC.Collect()
 
             For idxCurrEntity = 1 To intIndex
-                gdlgProgress.pbFolder.PerformStep()
-                gdlgProgress.Refresh()
+                QLOnProgressDlg(Sub()
+                    gdlgProgress.pbFolder.PerformStep()
+                    gdlgProgress.Refresh()
+                End Sub)
                 System.Threading.Thread.Sleep(0)
 
                 itmContactItem = Nothing
@@ -942,13 +984,17 @@ ExitFunction:
 
             intIndex = itmFolderItems.Count
             ' Kept at least 1 for the same reason as in the contacts loop: Value is set to 1 next.
-            gdlgProgress.pbFolder.Maximum = Math.Max(intIndex, 1)
-            gdlgProgress.pbFolder.Value = 1
+            QLOnProgressDlg(Sub()
+                gdlgProgress.pbFolder.Maximum = Math.Max(intIndex, 1)
+                gdlgProgress.pbFolder.Value = 1
+            End Sub)
             System.GC.Collect()
 
             For idxCurrEntity = 1 To intIndex
-                gdlgProgress.pbFolder.PerformStep()
-                gdlgProgress.Refresh()
+                QLOnProgressDlg(Sub()
+                    gdlgProgress.pbFolder.PerformStep()
+                    gdlgProgress.Refresh()
+                End Sub)
                 System.Threading.Thread.Sleep(0)
 
                 itmTaskItem = Nothing
@@ -977,7 +1023,9 @@ ExitFunction:
                             ' to 10 June and tasks due on the 5th, 8th, 12th and 15th, only the
                             ' first two are written.
                             idxCurrEntity = intIndex + 1
-                            gdlgProgress.pbFolder.Value = gdlgProgress.pbFolder.Maximum
+                            QLOnProgressDlg(Sub()
+                                gdlgProgress.pbFolder.Value = gdlgProgress.pbFolder.Maximum
+                            End Sub)
                         Else
                             If itmTaskItem.DueDate >= dteStartDate Then
                                 QLWriteXMLTaskItem(xtwXMLOutfile, itmTaskItem, fldTasks.FolderPath)

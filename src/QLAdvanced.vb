@@ -228,8 +228,10 @@ Public Class QLAdvanced
                                 ' see why the dialog is waiting.
                                 If gthrProgressThread.IsAlive Then
                                     '-- Restore visibility, we are going to wait
-                                    gdlgProgress.WindowState = FormWindowState.Normal
-                                    gdlgProgress.Activate()
+                                    QLOnProgressDlg(Sub()
+                                        gdlgProgress.WindowState = FormWindowState.Normal
+                                        gdlgProgress.Activate()
+                                    End Sub)
                                 End If
                                 '-- Wait for the running Full Gather,
                                 '-- but don't actually start a new one

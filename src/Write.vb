@@ -69,7 +69,9 @@ Module Write
                 If Not (gdlgProgress Is Nothing) Then
                     ' Cancel is disabled before the old files on the card are deleted. The
                     ' delete-then-write sequence below runs without a cancel check.
-                    gdlgProgress.btnCancel.Enabled = False
+                    QLOnProgressDlg(Sub()
+                        gdlgProgress.btnCancel.Enabled = False
+                    End Sub)
                 End If
 
                 ' Only the selected kinds are deleted, so unselected kinds keep their previous

@@ -770,8 +770,10 @@ Public Class QLSettings
             If gthrGatherThread IsNot Nothing Then
                 If gthrGatherThread.IsAlive = kblnTrue Then
                     If gthrProgressThread.IsAlive Then
-                        gdlgProgress.WindowState = FormWindowState.Normal
-                        gdlgProgress.Activate()
+                        QLOnProgressDlg(Sub()
+                            gdlgProgress.WindowState = FormWindowState.Normal
+                            gdlgProgress.Activate()
+                        End Sub)
                     Else
                         strTmp = resQLStrings.GetString("QL_ALREADY_GATHERING")
                         strTitle = resQLStrings.GetString("QL_SET_TITLE")

@@ -27,9 +27,8 @@ Public Class CollectTests
     End Function
 
     ''' <summary>
-    ''' What the settings dialog's Collect Now does, but for showing the progress dialog: Mono's painting
-    ''' can crash while the gather thread updates a shown one, and one test of it is enough. Returns the
-    ''' message the run ends with.
+    ''' What the settings dialog's Collect Now does, but for showing the progress dialog, which the
+    ''' progress and big mailbox tests show. Returns the message the run ends with.
     ''' </summary>
     Private Shared Function CollectNow(ByVal strAnswer As String) As String
         Dim usEnd As UserStep = Ui.Answer(strAnswer)
@@ -65,6 +64,41 @@ Public Class CollectTests
         Assert.Equal({"None"}, Texts(xdTasks, "//Task[Subject='Read handbook']/DueDate"))
         Assert.Empty(Texts(xdTasks, "//Task/Status"))
         Assert.Equal({"4"}, Texts(xdTasks, "/TaskData/NumberOfItems"))
+    End Sub
+
+    <Fact>
+    Public Sub CollectNowWithProgressOnABigMailboxLeavesTheExplorerAndSettingsOpenAndUsable()
+        Dim strCard As String = Host.NewCardSlot(True)
+        Dim olApp As Application = Host.NewUser(Host.SampleMailbox)
+        For intItem As Integer = 0 To 599
+            Folder(olApp, "Calendar").Items.Add(New AppointmentItem With {.Subject = "Meeting " & intItem, .Start = Today.AddDays(intItem Mod 81 - 40).AddHours(10)})
+            If intItem < 300 Then Folder(olApp, "Contacts").Items.Add(New ContactItem With {.FullName = "Contact " & intItem, .FileAs = "Contact " & intItem})
+            If intItem < 200 Then Folder(olApp, "Tasks").Items.Add(New TaskItem With {.Subject = "Task " & intItem, .DueDate = Today.AddDays(intItem Mod 61 - 30)})
+        Next
+        Start.Connect(olApp).OnStartupComplete(s_Custom)
+        Dim olExplorer As ExplorerClass = olApp.ActiveExplorer()
+
+        Dim usUser As UserStep = Ui.OnWindow(Of Windows.Forms.Form)(
+            Sub(frmExplorer)
+                Dim usSettings As UserStep = Ui.OnWindow(Of QLSettings)(
+                    Sub(dlgSettings)
+                        Dim usEnd As UserStep = Ui.Answer("OK")
+                        dlgSettings.btnCollectNow.PerformClick()
+                        Ui.Done(usEnd)
+                        Assert.Equal("QuickLook has collected your data and written it to the card.", Ui.Told)
+                        Assert.True(dlgSettings.Visible AndAlso dlgSettings.Enabled AndAlso dlgSettings.IsHandleCreated)
+                        dlgSettings.btnCancel.PerformClick()
+                    End Sub)
+                CType(frmExplorer.Controls("Standard"), Windows.Forms.ToolStrip).Items(0).PerformClick()
+                Ui.Done(usSettings)
+                Assert.True(frmExplorer.Visible AndAlso frmExplorer.Enabled AndAlso frmExplorer.IsHandleCreated)
+                frmExplorer.Close()
+            End Sub, fnReady:=Function(frmShown) frmShown Is olExplorer.Window)
+        olExplorer.Display()
+        Ui.Done(usUser)
+
+        Assert.Equal({"303"}, Texts(Host.FromCard(Path.Combine(strCard, "Contacts.XML")), "/ContactData/NumberOfItems"))
+        Assert.Equal({"Calendar.XML", "Contacts.XML", "Tasks.XML"}, Directory.GetFiles(strCard).Select(Function(strFile) Path.GetFileName(strFile)).OrderBy(Function(strName) strName).ToArray())
     End Sub
 
     <Fact>
