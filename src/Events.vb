@@ -605,9 +605,8 @@ Module Events
 
                         ' sort it!
                         trnXform.Load(gstrQLHomeDir & "\XSL\CalSort.xsl")
-                        ' The sort reads CalMerge.Xml and writes Calendar.xml. Windows file names
-                        ' are case-insensitive, so this is the same snapshot the change handler
-                        ' opens as Calendar.XML.
+                        ' The sort reads CalMerge.XML and writes Calendar.XML, the same snapshot
+                        ' the change handler opens.
                         trnXform.Transform(gstrTempSyviTorDir & "\CalMerge.XML", gstrTempSyviTorDir & "\Calendar.XML")
 
                         ' randomize

@@ -28,8 +28,7 @@ Module Merge
             QLMergeTasksXML()
 
             ' Each sort reads the merge file written just above, so the three merges must run
-            ' before this point. The path differs from the writer's only in letter case, which
-            ' Windows paths ignore.
+            ' before this point.
             xsltTask.Load(gstrQLHomeDir & "\XSL\CalSort.xsl")
             xsltTask.Transform(gstrTempSyviTorDir & "\CalMerge.XML", gstrTempSyviTorDir & "\Calendar.XML")
 
