@@ -13,7 +13,7 @@ Public Module InstalledState
             rkQuickLook.SetValue("Version", "2.0.1.3")
         End Using
         Directory.CreateDirectory(HomeFolder & "\XSL")
-        For Each strStylesheet As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "XSL"))
+        For Each strStylesheet As String In Directory.GetFiles(Path.Combine(Path.GetDirectoryName(GetType(InstalledState).Assembly.Location), "XSL"))
             File.Copy(strStylesheet, HomeFolder & "\XSL\" & Path.GetFileName(strStylesheet), True)
         Next
     End Sub

@@ -9,7 +9,7 @@ Imports Xunit
 Friend Module Host
 
     Public ReadOnly Log As String = InstalledState.HomeFolder & "\QLook.log"
-    Public ReadOnly SampleMailbox As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Mailbox.xml"))
+    Public ReadOnly SampleMailbox As String = File.ReadAllText(Path.Combine(Path.GetDirectoryName(GetType(Host).Assembly.Location), "Mailbox.xml"))
 
     ''' <summary>The sample mailbox's store, as its folder paths begin.</summary>
     Public Const Mailbox As String = "\\Mailbox - Pat Doe\"
