@@ -27,7 +27,7 @@ Friend Module Host
         For Each strData As String In {"\XML", "\XMLSave"}
             If Directory.Exists(InstalledState.HomeFolder & strData) Then Directory.Delete(InstalledState.HomeFolder & strData, True)
         Next
-        Dim strMailboxFile As String = Path.GetTempFileName()
+        Dim strMailboxFile As String = Path.Combine(Path.GetTempPath(), "SyviTor.Tests.Mailbox.xml")
         File.WriteAllText(strMailboxFile, strMailbox)
         Return New Application(strMailboxFile)
     End Function
@@ -51,9 +51,10 @@ Friend Module Host
         End Using
     End Sub
 
-    ''' <summary>A new working folder (where the card's library looks), with a prepared card E: in it or none.</summary>
+    ''' <summary>The working folder (where the card's library looks), emptied, with a prepared card E: in it or none.</summary>
     Public Function NewCardSlot(ByVal blnWithCard As Boolean) As String
-        Dim strSlot As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Dim strSlot As String = Path.Combine(Path.GetTempPath(), "SyviTor.Tests.Slot")
+        If Directory.Exists(strSlot) Then Directory.Delete(strSlot, True)
         Directory.CreateDirectory(strSlot)
         If blnWithCard Then Directory.CreateDirectory(Path.Combine(strSlot, "E:", "QLook"))
         Environment.CurrentDirectory = strSlot
