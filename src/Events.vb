@@ -540,14 +540,14 @@ Module Events
                 ' add if enabled
                 If (((gdwSettings And 1) = 1) And (gdwSettings And 2)) Then
                     ' Today is midnight, so the window runs from midnight gdwCalendarDaysBefore
-                    ' days ago to midnight gdwCalendarDaysAfter days ahead, with both ends
-                    ' included. With 7 before and 14 after, an item starting at 00:00 fourteen
-                    ' days out is inside, but one at 09:00 that day is outside.
+                    ' days ago up to the midnight that ends the day gdwCalendarDaysAfter days
+                    ' ahead. With 7 before and 14 after, an item starting at 09:00 fourteen days
+                    ' out is inside, and one at 00:00 fifteen days out is outside.
                     dStartDate = DateAdd(DateInterval.Day, (0 - gdwCalendarDaysBefore), Today)
-                    dEndDate = DateAdd(DateInterval.Day, gdwCalendarDaysAfter, Today)
+                    dEndDate = DateAdd(DateInterval.Day, gdwCalendarDaysAfter + 1, Today)
                     ' Only the start is tested, so an appointment that began before the window but
                     ' runs into it is not handled.
-                    If apSource.Start >= dStartDate And apSource.Start <= dEndDate Then
+                    If apSource.Start >= dStartDate And apSource.Start < dEndDate Then
                         ' Waiting for a running gather keeps this handler's file work from
                         ' overlapping it. The message box is modal, so Join begins only after the
                         ' user dismisses it, and then blocks this thread until the gather ends.
@@ -827,8 +827,8 @@ Module Events
 
                 If (((gdwSettings And 1) = 1) And (gdwSettings And 2)) Then
                     dStartDate = DateAdd(DateInterval.Day, (0 - gdwCalendarDaysBefore), Today)
-                    dEndDate = DateAdd(DateInterval.Day, gdwCalendarDaysAfter, Today)
-                    If apSource.Start >= dStartDate And apSource.Start <= dEndDate Then
+                    dEndDate = DateAdd(DateInterval.Day, gdwCalendarDaysAfter + 1, Today)
+                    If apSource.Start >= dStartDate And apSource.Start < dEndDate Then
                         If gthrGatherThread IsNot Nothing Then
                             If gthrGatherThread.IsAlive = True Then
                                 strMsg = rmanStrings.GetString("QL_WAIT_FOR_GATHER")

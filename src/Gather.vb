@@ -141,8 +141,13 @@ Module Gather
             'create temp folders
             If (Directory.Exists(gstrTempSyviTorDir)) Then
                 ' The previous run's files are kept under gstrTempSyviTorDirSave while the new ones
-                ' are gathered. They are deleted only at the end of a run that gets that far.
-                Rename(gstrTempSyviTorDir, gstrTempSyviTorDirSave)
+                ' are gathered. They are deleted only at the end of a run that gets that far; a run
+                ' that did not leaves them there, and they stay the saved copy in place of its own.
+                If Directory.Exists(gstrTempSyviTorDirSave) Then
+                    Directory.Delete(gstrTempSyviTorDir, True)
+                Else
+                    Rename(gstrTempSyviTorDir, gstrTempSyviTorDirSave)
+                End If
                 System.Threading.Thread.Sleep(500)
                 Directory.CreateDirectory(gstrTempSyviTorDir)
             Else
@@ -237,6 +242,14 @@ Module Gather
         Catch
             QLErrMsg()
             blnSuccess = False
+            ' The dialog is closed here too, or it stays open; a Cancel closes it itself, once this
+            ' thread has ended.
+            If Not gdlgProgress Is Nothing And Not gblnGatherAborted Then
+                QLOnProgressDlg(Sub()
+                    gdlgProgress.m_blnAllowClose = True
+                    gdlgProgress.Close()
+                End Sub)
+            End If
 
         End Try
 
@@ -404,11 +417,12 @@ ExitFunction:
 
             'set the start and end dates
             dteStartDate = DateAdd(DateInterval.Day, -gdwCalendarDaysBefore, Today)
-            dteEndDate = DateAdd(DateInterval.Day, gdwCalendarDaysAfter, Today)
+            ' The end is midnight after the window's last day, so that whole day is in it.
+            dteEndDate = DateAdd(DateInterval.Day, gdwCalendarDaysAfter + 1, Today)
 
             'Set the filter to restrict only to items within appropriate windows
             strRest = "([Start] >= '" & dteStartDate.ToShortDateString & "' AND" & _
-                       " [Start] <= '" & dteEndDate.ToShortDateString & "')"
+                       " [Start] < '" & dteEndDate.ToShortDateString & "')"
             itmFolderItems = fldCalendar.Items
             itmFolderItems.Sort("[Start]")
             itmFolderItems.IncludeRecurrences = True

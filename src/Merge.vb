@@ -144,8 +144,10 @@ Module Merge
         Catch
 
             QLErrMsg()
-            xmlwCalTarget.Flush()
-            xmlwCalTarget.Close()
+            If Not xmlwCalTarget Is Nothing Then
+                xmlwCalTarget.Flush()
+                xmlwCalTarget.Close()
+            End If
             blnResult = False
 
         End Try
@@ -266,8 +268,10 @@ Module Merge
         Catch
 
             QLErrMsg()
-            xmlwConTarget.Flush()
-            xmlwConTarget.Close()
+            If Not xmlwConTarget Is Nothing Then
+                xmlwConTarget.Flush()
+                xmlwConTarget.Close()
+            End If
             blnResult = False
 
         End Try
@@ -388,8 +392,10 @@ Module Merge
         Catch
 
             QLErrMsg()
-            xmlwTskTarget.Flush()
-            xmlwTskTarget.Close()
+            If Not xmlwTskTarget Is Nothing Then
+                xmlwTskTarget.Flush()
+                xmlwTskTarget.Close()
+            End If
             blnResult = False
 
         End Try

@@ -78,10 +78,10 @@ Public Class QLProgress
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 
         gblnGatherAborted = True
-        ' Abort does not wait for the thread to stop. The pause gives it time to release the temp
-        ' files before the folder is deleted.
+        ' Abort does not wait for the thread to stop. The Join does, so the thread has released
+        ' the temp files before the folder is deleted.
         gthrGatherThread.Abort()
-        Threading.Thread.Sleep(500)
+        gthrGatherThread.Join()
         Directory.Delete(gstrTempSyviTorDir, True)
         Threading.Thread.Sleep(500)
         ' Puts the saved data folder back in place of the partial one.

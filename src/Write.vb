@@ -94,9 +94,8 @@ Module Write
                     System.IO.Directory.CreateDirectory(gstrSyviTorDir)
                 End If
 
-                ' A nonzero FileEncrypt code is logged with the target path and sets the global
-                ' error flag. It does not clear blnResult, so the return value stays True for
-                ' encryption failures.
+                ' A nonzero FileEncrypt code is logged with the target path, sets the global
+                ' error flag and makes the return value False.
                 If blnEncrypt = True Then 'Write encrypted files
                     If blnWriteCal Then 'Write Calendar folder data
                         ' Reads from gstrTempSyviTorDir and writes the encrypted copy to the card.
@@ -110,6 +109,7 @@ Module Write
                                          gstrSyviTorDir & "\Calendar.XML")
                             QLWriteLog(strText)
                             gblnGlobalErrorFlag = True
+                            blnResult = False
                         End If
                     End If
                     If blnWriteCon Then 'Write Contacts folder data
@@ -121,6 +121,7 @@ Module Write
                                      gstrSyviTorDir & "\Contacts.XML")
                             QLWriteLog(strText)
                             gblnGlobalErrorFlag = True
+                            blnResult = False
                         End If
                     End If
                     If blnWriteTsk Then 'Write Tasks folder data
@@ -132,6 +133,7 @@ Module Write
                                      gstrSyviTorDir & "\Tasks.XML")
                             QLWriteLog(strText)
                             gblnGlobalErrorFlag = True
+                            blnResult = False
                         End If
                     End If
                 Else ' write cleartext files

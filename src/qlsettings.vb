@@ -353,7 +353,7 @@ Public Class QLSettings
                     ckbEnableTasks.Enabled = True
                     QLCEnableDisableTasks(ckbEnableTasks.Checked)
 
-                    btnCollectNow.Enabled = True
+                    btnCollectNow.Enabled = ckbEnableCalendar.Checked Or ckbEnableContacts.Checked Or ckbEnableTasks.Checked
                     btnEraseNow.Enabled = True
                     btnAdvanced.Enabled = True
 

@@ -46,13 +46,14 @@ Public Class CollectTests
     Public Sub CollectNowPutsTheSelectedFoldersChosenFieldsMergedSortedAndEncryptedOnTheCard()
         Dim strCard As String = Host.NewCardSlot(True)
         Dim olApp As Application = Started(127)
+        Folder(olApp, "Calendar").Items.Add(New AppointmentItem With {.Subject = "Last day", .Start = Today.AddDays(30).AddHours(9)})
 
         Assert.Equal("QuickLook has collected your data and written it to the card.", CollectNow("OK"))
 
         Dim xdCalendar As XmlDocument = Host.FromCard(Path.Combine(strCard, "Calendar.XML"))
-        Assert.Equal({"Dentist", "Team meeting", "Kick-off", "Yoga", "Budget review", "Release"}, Texts(xdCalendar, "/CalendarData/Appointments/Appointment/Subject"))
+        Assert.Equal({"Dentist", "Team meeting", "Kick-off", "Yoga", "Budget review", "Release", "Last day"}, Texts(xdCalendar, "/CalendarData/Appointments/Appointment/Subject"))
         Assert.Equal({"Folder", "StartTime", "Subject"}, xdCalendar.SelectNodes("//Appointment[1]/*").Cast(Of XmlNode)().Select(Function(xn) xn.Name).ToArray())
-        Assert.Equal({"Pat Doe", "Start", "6"}, Texts(xdCalendar, "/CalendarData/User|//StartTimeString|/CalendarData/NumberOfItems"))
+        Assert.Equal({"Pat Doe", "Start", "7"}, Texts(xdCalendar, "/CalendarData/User|//StartTimeString|/CalendarData/NumberOfItems"))
 
         Dim xdContacts As XmlDocument = Host.FromCard(Path.Combine(strCard, "Contacts.XML"))
         Assert.Equal({"Bell, Ann", "Lee, Sam", "Roe, Kim"}, Texts(xdContacts, "//Contact/FileAs"))
@@ -127,6 +128,17 @@ Public Class CollectTests
         Host.NewCardSlot(False)
         Assert.Equal("QuickLook met errors while collecting data. Do you want to view the log file?", CollectNow("No"))
         Assert.Contains("No CompactFlash card was found. The data was not written.", File.ReadAllText(Host.Log))
+    End Sub
+
+    <Fact>
+    Public Sub CollectNowAfterARunThatDidNotFinishWritesTheCard()
+        Dim strCard As String = Host.NewCardSlot(True)
+        Started(127)
+        Directory.CreateDirectory(InstalledState.HomeFolder & "\XML")
+        Directory.CreateDirectory(InstalledState.HomeFolder & "\XMLSave")
+
+        Assert.Equal("QuickLook has collected your data and written it to the card.", CollectNow("OK"))
+        Assert.Equal(3, Directory.GetFiles(strCard).Length)
     End Sub
 
     ''' <summary>

@@ -34,10 +34,11 @@ Public Class ContinuousTests
 
         Folder(olApp, "Projects").Items.Add(New AppointmentItem With {.Subject = "Added", .Start = Today.AddDays(4)})
         Folder(olApp, "Calendar").Items.Add(New AppointmentItem With {.Subject = "Far away", .Start = Today.AddDays(40)})
+        Folder(olApp, "Calendar").Items.Add(New AppointmentItem With {.Subject = "Last day", .Start = Today.AddDays(30).AddHours(9)})
         Folder(olApp, "Contacts").Items.Add(New ContactItem With {.FullName = "Zoe Ash", .FileAs = "Ash, Zoe"})
         Folder(olApp, "Tasks").Items.Add(New TaskItem With {.Subject = "Someday"})
 
-        Assert.Equal({"Dentist", "Team meeting", "Kick-off", "Yoga", "Added", "Budget review", "Release"},
+        Assert.Equal({"Dentist", "Team meeting", "Kick-off", "Yoga", "Added", "Budget review", "Release", "Last day"},
                      Card(strCard, "Calendar.XML", "//Appointment/Subject"))
         Assert.Equal({"Ash, Zoe", "Bell, Ann", "Lee, Sam", "Roe, Kim"}, Card(strCard, "Contacts.XML", "//Contact/FileAs"))
         Assert.Equal({"Renew passport", "Send report", "Book flights", "Read handbook", "Someday"}, Card(strCard, "Tasks.XML", "//Task/Subject"))
