@@ -79,6 +79,7 @@ Public Class Connect
             ' The registry value is converted implicitly. A missing or unconvertible
             ' TraceSwitch value ends OnConnection here, just like a missing key.
             gQLTraceSwitch.Level = rkQLRegistryKey.GetValue("TraceSwitch")
+            rkQLRegistryKey.Close()
 
             ' Tracing starts only after the level is set, so this entry is filtered by the
             ' configured level. QLTraceExit in the Finally still runs if the failure happens
@@ -561,6 +562,7 @@ Public Class Connect
             ' unset, so they are rewritten next time.
             QLErrMsg()
         End Try
+        If Not rkCURegistryKey Is Nothing Then rkCURegistryKey.Close()
 
         QLTraceExit()
 
@@ -693,6 +695,7 @@ Public Class Connect
                 ' The bitmap is disposed only after PasteFace has read the image from the
                 ' clipboard.
                 bmpQLButtonBitmap.Dispose()
+                smStream.Dispose()
 
 
                 '*

@@ -522,6 +522,8 @@ Module Events
     Public Sub QLHandleCalItemAddEvent(ByVal objItem As Object)
         Call QLTraceEnter("QLHandleCalItemAddEvent")
 
+        Dim xwXML As XmlTextWriter = Nothing
+
         Try
             Dim dEndDate As Date
             Dim dStartDate As Date
@@ -569,7 +571,7 @@ Module Events
                         strTempCal = gstrTempSyviTorDir & "\Cal" & gintCalCounter.ToString & ".XML"
                         ' Passing Nothing as the encoding makes the writer emit UTF-8 with no
                         ' encoding attribute in the declaration.
-                        Dim xwXML As New XmlTextWriter(strTempCal, Nothing)
+                        xwXML = New XmlTextWriter(strTempCal, Nothing)
                         xwXML.Formatting = Formatting.Indented
                         xwXML.WriteStartDocument()
 
@@ -616,6 +618,7 @@ Module Events
             End If
         Catch
             Call QLErrMsg()
+            If Not xwXML Is Nothing Then xwXML.Close()
         End Try
 
         Call QLTraceExit()
@@ -629,6 +632,8 @@ Module Events
     '****************************************************************************************
     Public Sub QLHandleConItemAddEvent(ByVal objItem As Object)
         Call QLTraceEnter("QLHandleConItemAddEvent")
+
+        Dim xwXML As XmlTextWriter = Nothing
 
         Try
             Dim coSource As ContactItem
@@ -658,7 +663,7 @@ Module Events
                     Call QLWriteLog(strMsg)
                     gintConCounter = gintConCounter + 1
                     strTempCon = gstrTempSyviTorDir & "\Con" & gintConCounter.ToString & ".XML"
-                    Dim xwXML As New XmlTextWriter(strTempCon, Nothing)
+                    xwXML = New XmlTextWriter(strTempCon, Nothing)
                     xwXML.Formatting = Formatting.Indented
                     xwXML.WriteStartDocument()
 
@@ -696,6 +701,7 @@ Module Events
             End If
         Catch
             Call QLErrMsg()
+            If Not xwXML Is Nothing Then xwXML.Close()
         End Try
 
         Call QLTraceExit()
@@ -709,6 +715,8 @@ Module Events
     '****************************************************************************************
     Public Sub QLHandleTskItemAddEvent(ByVal objItem As Object)
         Call QLTraceEnter("QLHandleTskItemAddEvent")
+
+        Dim xwXML As XmlTextWriter = Nothing
 
         Try
             Dim dEndDate As Date
@@ -748,7 +756,7 @@ Module Events
 
                         gintTskCounter = gintTskCounter + 1
                         strTempTsk = gstrTempSyviTorDir & "\Tsk" & gintTskCounter.ToString & ".XML"
-                        Dim xwXML As New XmlTextWriter(strTempTsk, Nothing)
+                        xwXML = New XmlTextWriter(strTempTsk, Nothing)
                         xwXML.Formatting = Formatting.Indented
                         xwXML.WriteStartDocument()
 
@@ -787,6 +795,7 @@ Module Events
             End If
         Catch
             Call QLErrMsg()
+            If Not xwXML Is Nothing Then xwXML.Close()
         End Try
 
         Call QLTraceExit()
@@ -800,6 +809,8 @@ Module Events
     '****************************************************************************************
     Public Sub QLHandleCalItemChangeEvent(ByVal objItem As Object)
         Call QLTraceEnter("QLHandleCalItemChangeEvent")
+
+        Dim xwWriter As XmlTextWriter = Nothing
 
         Try
             Dim blnFound As Boolean
@@ -817,7 +828,6 @@ Module Events
             Dim strCalXML As String
             Dim xdDoc As New XmlDocument
             xnReader = Nothing
-            Dim xwWriter As XmlTextWriter = Nothing
             Dim trnXform As New XslTransform
 
             rmanStrings = New ResourceManager("SyviTor.Strings", Assembly.GetExecutingAssembly())
@@ -942,6 +952,9 @@ Module Events
             End If
         Catch
             Call QLErrMsg()
+            ' An error after CalNew.XML was opened would otherwise leave it open, and the next
+            ' change could not create it again.
+            If Not xwWriter Is Nothing Then xwWriter.Close()
         End Try
 
         Call QLTraceExit()
@@ -956,6 +969,8 @@ Module Events
     Public Sub QLHandleConItemChangeEvent(ByVal objItem As Object)
         Call QLTraceEnter("QLHandleConItemChangeEvent")
 
+        Dim xwWriter As XmlTextWriter = Nothing
+
         Try
             Dim blnReadStatus As Boolean
             Dim coSource As ContactItem
@@ -969,7 +984,6 @@ Module Events
             Dim strConXML As String
             Dim xdDoc As New XmlDocument
             xnReader = Nothing
-            Dim xwWriter As XmlTextWriter = Nothing
             Dim trnXform As New XslTransform
 
             rmanStrings = New ResourceManager("SyviTor.Strings", Assembly.GetExecutingAssembly())
@@ -1066,6 +1080,7 @@ Module Events
             End If
         Catch
             Call QLErrMsg()
+            If Not xwWriter Is Nothing Then xwWriter.Close()
         End Try
 
         Call QLTraceExit()
@@ -1079,6 +1094,8 @@ Module Events
     '****************************************************************************************
     Public Sub QLHandleTskItemChangeEvent(ByVal objItem As Object)
         Call QLTraceEnter("QLHandleTskItemChangeEvent")
+
+        Dim xwWriter As XmlTextWriter = Nothing
 
         Try
             Dim blnFound As Boolean
@@ -1096,7 +1113,6 @@ Module Events
             Dim strTskXML As String
             Dim xdDoc As New XmlDocument
             xnReader = Nothing
-            Dim xwWriter As XmlTextWriter = Nothing
             Dim trnXform As New XslTransform
 
             rmanStrings = New ResourceManager("SyviTor.Strings", Assembly.GetExecutingAssembly())
@@ -1206,6 +1222,7 @@ Module Events
             End If
         Catch
             Call QLErrMsg()
+            If Not xwWriter Is Nothing Then xwWriter.Close()
         End Try
 
         Call QLTraceExit()

@@ -350,6 +350,7 @@ Module Globals
             If gblnRunUnInitHandler Then
 
                 ' run this method only once
+                QLTraceExit()
                 Exit Sub
 
             Else

@@ -58,6 +58,7 @@ Public Class QLSettings
             Else
                 ' A missing TraceSwitch value gives CInt(Nothing) = 0, which is TraceLevel.Off.
                 gQLTraceSwitch.Level = CType(CInt(colSettings.GetValue("TraceSwitch")), TraceLevel)
+                colSettings.Close()
 
                 resQLStrings = New System.Resources.ResourceManager("SyviTor.Strings", Me.GetType().Assembly)
 
