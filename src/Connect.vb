@@ -241,9 +241,9 @@ Public Class Connect
             '* Check if IXVEVO QuickLook is enabled
             '*
 
-            If ((gdwSettings And 1) = 1) And _
-               ((gdwSettings And 48) = 32 Or _
-                (gdwSettings And 48) = 16) Then
+            If ((gdwSettings And QL_SETTINGS_PIM_ENABLED) = QL_SETTINGS_PIM_ENABLED) And _
+               ((gdwSettings And QL_SETTINGS_COLLECTION) = QL_SETTINGS_COLLECTION_STARTUP Or _
+                (gdwSettings And QL_SETTINGS_COLLECTION) = QL_SETTINGS_COLLECTION_CONTINUOUS) Then
 
                 '*
                 '* Set progress indicator display flag
@@ -271,8 +271,8 @@ Public Class Connect
             '* Check if IXVEVO QuickLook is enabled and if events is selected
             '*
 
-            If ((gdwSettings And 1) = 1) And _
-               ((gdwSettings And 48) = 16) Then
+            If ((gdwSettings And QL_SETTINGS_PIM_ENABLED) = QL_SETTINGS_PIM_ENABLED) And _
+               ((gdwSettings And QL_SETTINGS_COLLECTION) = QL_SETTINGS_COLLECTION_CONTINUOUS) Then
                 ' Handlers are attached only for mode 16. This happens after the gather thread
                 ' has started and before the Join below, so both may run at once.
                 QLSetAllEventHandlers()

@@ -540,7 +540,7 @@ Module Events
                 apSource = CType(objItem, AppointmentItem)
 
                 ' add if enabled
-                If (((gdwSettings And 1) = 1) And (gdwSettings And 2)) Then
+                If (((gdwSettings And QL_SETTINGS_PIM_ENABLED) = QL_SETTINGS_PIM_ENABLED) And (gdwSettings And QL_SETTINGS_CALENDAR_ENABLED)) Then
                     ' Today is midnight, so the window runs from midnight gdwCalendarDaysBefore
                     ' days ago up to the midnight that ends the day gdwCalendarDaysAfter days
                     ' ahead. With 7 before and 14 after, an item starting at 09:00 fourteen days
@@ -649,7 +649,7 @@ Module Events
                 coSource = CType(objItem, ContactItem)
 
                 ' add if enabled
-                If (((gdwSettings And 1) = 1) And (gdwSettings And 4)) Then
+                If (((gdwSettings And QL_SETTINGS_PIM_ENABLED) = QL_SETTINGS_PIM_ENABLED) And (gdwSettings And QL_SETTINGS_CONTACTS_ENABLED)) Then
                     If gthrGatherThread IsNot Nothing Then
                         If gthrGatherThread.IsAlive = True Then
                             strMsg = rmanStrings.GetString("QL_WAIT_FOR_GATHER")
@@ -734,14 +734,14 @@ Module Events
                 tkSource = CType(objItem, TaskItem)
 
                 ' add if enabled
-                If (((gdwSettings And 1) = 1) And (gdwSettings And 8)) Then
+                If (((gdwSettings And QL_SETTINGS_PIM_ENABLED) = QL_SETTINGS_PIM_ENABLED) And (gdwSettings And QL_SETTINGS_TASKS_ENABLED)) Then
                     dStartDate = DateAdd(DateInterval.Day, (0 - gdwTasksDaysBefore), Today)
                     dEndDate = DateAdd(DateInterval.Day, gdwTasksDaysAfter, Today)
                     ' Outlook stores 1/1/4501 as the due date of a task with no due date, so
                     ' undated tasks are always included whatever the window. Day and month are
                     ' both 1, so the string parses the same under day-first and month-first
                     ' cultures.
-                    If tkSource.DueDate = CDate("1/1/4501") Or (tkSource.DueDate >= dStartDate And tkSource.DueDate <= dEndDate) Then
+                    If tkSource.DueDate = CDate(NULL_DATE) Or (tkSource.DueDate >= dStartDate And tkSource.DueDate <= dEndDate) Then
                         If gthrGatherThread IsNot Nothing Then
                             If gthrGatherThread.IsAlive = True Then
                                 strMsg = rmanStrings.GetString("QL_WAIT_FOR_GATHER")
@@ -835,7 +835,7 @@ Module Events
             If TypeOf objItem Is AppointmentItem Then
                 apSource = CType(objItem, AppointmentItem)
 
-                If (((gdwSettings And 1) = 1) And (gdwSettings And 2)) Then
+                If (((gdwSettings And QL_SETTINGS_PIM_ENABLED) = QL_SETTINGS_PIM_ENABLED) And (gdwSettings And QL_SETTINGS_CALENDAR_ENABLED)) Then
                     dStartDate = DateAdd(DateInterval.Day, (0 - gdwCalendarDaysBefore), Today)
                     dEndDate = DateAdd(DateInterval.Day, gdwCalendarDaysAfter + 1, Today)
                     If apSource.Start >= dStartDate And apSource.Start < dEndDate Then
@@ -991,7 +991,7 @@ Module Events
             If TypeOf objItem Is ContactItem Then
                 coSource = CType(objItem, ContactItem)
 
-                If (((gdwSettings And 1) = 1) And (gdwSettings And 4)) Then
+                If (((gdwSettings And QL_SETTINGS_PIM_ENABLED) = QL_SETTINGS_PIM_ENABLED) And (gdwSettings And QL_SETTINGS_CONTACTS_ENABLED)) Then
                     If gthrGatherThread IsNot Nothing Then
                         If gthrGatherThread.IsAlive = True Then
                             strMsg = rmanStrings.GetString("QL_WAIT_FOR_GATHER")
@@ -1119,13 +1119,13 @@ Module Events
 
             If TypeOf objItem Is TaskItem Then
                 tkSource = CType(objItem, TaskItem)
-                If (((gdwSettings And 1) = 1) And (gdwSettings And 8)) Then
+                If (((gdwSettings And QL_SETTINGS_PIM_ENABLED) = QL_SETTINGS_PIM_ENABLED) And (gdwSettings And QL_SETTINGS_TASKS_ENABLED)) Then
                     dStartDate = DateAdd(DateInterval.Day, (0 - gdwTasksDaysBefore), Today)
                     dEndDate = DateAdd(DateInterval.Day, gdwTasksDaysAfter, Today)
                     ' Undated tasks (1/1/4501) pass regardless of the window. Dated tasks must
                     ' fall between midnight gdwTasksDaysBefore days ago and midnight
                     ' gdwTasksDaysAfter days ahead, inclusive.
-                    If tkSource.DueDate = CDate("1/1/4501") Or (tkSource.DueDate >= dStartDate And tkSource.DueDate <= dEndDate) Then
+                    If tkSource.DueDate = CDate(NULL_DATE) Or (tkSource.DueDate >= dStartDate And tkSource.DueDate <= dEndDate) Then
                         If gthrGatherThread IsNot Nothing Then
                             If gthrGatherThread.IsAlive = True Then
                                 strMsg = rmanStrings.GetString("QL_WAIT_FOR_GATHER")

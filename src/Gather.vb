@@ -162,8 +162,8 @@ Module Gather
             gintTskCounter = 0
 
             'gather calendar data
-            If ((gdwSettings And 1) = 1) Then
-                If ((gdwSettings And 2) = 2) Then
+            If ((gdwSettings And QL_SETTINGS_PIM_ENABLED) = QL_SETTINGS_PIM_ENABLED) Then
+                If ((gdwSettings And QL_SETTINGS_CALENDAR_ENABLED) = QL_SETTINGS_CALENDAR_ENABLED) Then
                     QLOnProgressDlg(Sub()
                         gdlgProgress.lblOverall.Text = rmStrings.GetString("QL_PROGRESS_GATHERING_CAL")
                         gdlgProgress.Refresh()
@@ -178,7 +178,7 @@ Module Gather
                     QLGatherAllDataByType(1)
                 End If
 
-                If ((gdwSettings And 4) = 4) Then
+                If ((gdwSettings And QL_SETTINGS_CONTACTS_ENABLED) = QL_SETTINGS_CONTACTS_ENABLED) Then
                     QLOnProgressDlg(Sub()
                         gdlgProgress.lblOverall.Text = rmStrings.GetString("QL_PROGRESS_GATHERING_CON")
                         gdlgProgress.Refresh()
@@ -189,7 +189,7 @@ Module Gather
                     QLGatherAllDataByType(2)
                 End If
 
-                If ((gdwSettings And 8) = 8) Then
+                If ((gdwSettings And QL_SETTINGS_TASKS_ENABLED) = QL_SETTINGS_TASKS_ENABLED) Then
                     QLOnProgressDlg(Sub()
                         gdlgProgress.lblOverall.Text = rmStrings.GetString("QL_PROGRESS_GATHERING_TSK")
                         gdlgProgress.Refresh()
@@ -599,24 +599,24 @@ ExitFunction:
             xmlwFile.WriteElementString("Folder", strFolderPath)
 
             'write basic info
-            If (intMask And 1) <> 0 Then xmlwFile.WriteElementString("StartTime", itmAppointment.Start.ToString("s"))
-            If (intMask And 2) <> 0 Then xmlwFile.WriteElementString("Subject", itmAppointment.Subject)
-            If (intMask And 4) <> 0 Then xmlwFile.WriteElementString("Location", itmAppointment.Location)
+            If (intMask And QL_CALDATA_START_TIME) <> 0 Then xmlwFile.WriteElementString("StartTime", itmAppointment.Start.ToString("s"))
+            If (intMask And QL_CALDATA_SUBJECT) <> 0 Then xmlwFile.WriteElementString("Subject", itmAppointment.Subject)
+            If (intMask And QL_CALDATA_LOCATION) <> 0 Then xmlwFile.WriteElementString("Location", itmAppointment.Location)
             ' EndTime carries only the time of day; the date comes from StartTime.
-            If (intMask And 8) <> 0 Then xmlwFile.WriteElementString("EndTime", itmAppointment.End.ToString("HH:mm"))
+            If (intMask And QL_CALDATA_END_TIME) <> 0 Then xmlwFile.WriteElementString("EndTime", itmAppointment.End.ToString("HH:mm"))
 
             'write the more complex values
-            If (intMask And 16) <> 0 Then xmlwFile.WriteElementString("Organizer", itmAppointment.Organizer)
-            If (intMask And 32) <> 0 Then xmlwFile.WriteElementString("RequiredAttendees", itmAppointment.RequiredAttendees)
-            If (intMask And 64) <> 0 Then xmlwFile.WriteElementString("OptionalAttendees", itmAppointment.OptionalAttendees)
-            If (intMask And 128) <> 0 Then
+            If (intMask And QL_CALDATA_ORGANIZER) <> 0 Then xmlwFile.WriteElementString("Organizer", itmAppointment.Organizer)
+            If (intMask And QL_CALDATA_REQ_ATTENDEES) <> 0 Then xmlwFile.WriteElementString("RequiredAttendees", itmAppointment.RequiredAttendees)
+            If (intMask And QL_CALDATA_OPT_ATTENDEES) <> 0 Then xmlwFile.WriteElementString("OptionalAttendees", itmAppointment.OptionalAttendees)
+            If (intMask And QL_CALDATA_RECURRING) <> 0 Then
                 If itmAppointment.IsRecurring = True Then
                     xmlwFile.WriteElementString("Recurring", gstrTrue)
                 Else
                     xmlwFile.WriteElementString("Recurring", gstrFalse)
                 End If
             End If
-            If (intMask And 256) <> 0 Then
+            If (intMask And QL_CALDATA_BUSY_STATUS) <> 0 Then
                 Select Case itmAppointment.BusyStatus
                     Case OlBusyStatus.olBusy
                         strBlank = gstrBSBusy
@@ -632,7 +632,7 @@ ExitFunction:
                 End Select
                 xmlwFile.WriteElementString("BusyStatus", strBlank)
             End If
-            If (intMask And 512) <> 0 Then xmlwFile.WriteElementString("Body", itmAppointment.Body)
+            If (intMask And QL_CALDATA_BODY) <> 0 Then xmlwFile.WriteElementString("Body", itmAppointment.Body)
 
             'close the appointment
             xmlwFile.WriteEndElement()
@@ -698,37 +698,37 @@ ExitFunction:
             xmlwFile.WriteElementString("Folder", strFolderPath)
 
             'write basic info
-            If (intMask And 1) <> 0 Then
+            If (intMask And QL_CALDATA_START_TIME) <> 0 Then
 10:             dteTempDate = itmAppointment.Start
                 ' The late-bound Start comes back as Object. It is assigned to a Date so that the
                 ' "s" format can be applied.
                 xmlwFile.WriteElementString("StartTime", dteTempDate.ToString("s"))
             End If
-            If (intMask And 2) <> 0 Then
+            If (intMask And QL_CALDATA_SUBJECT) <> 0 Then
 20:             xmlwFile.WriteElementString("Subject", itmAppointment.Subject)
             End If
-            If (intMask And 4) <> 0 Then
+            If (intMask And QL_CALDATA_LOCATION) <> 0 Then
 30:             xmlwFile.WriteElementString("Location", itmAppointment.Location)
             End If
-            If (intMask And 8) <> 0 Then
+            If (intMask And QL_CALDATA_END_TIME) <> 0 Then
                 dteTempDate = itmAppointment.End
 40:             xmlwFile.WriteElementString("EndTime", dteTempDate.ToString("HH:mm"))
             End If
 
             'write the more complex values
-            If (intMask And 16) <> 0 Then
+            If (intMask And QL_CALDATA_ORGANIZER) <> 0 Then
 50:             xmlwFile.WriteElementString("Organizer", gstrConflictingItem)
             End If
-            If (intMask And 32) <> 0 Then
+            If (intMask And QL_CALDATA_REQ_ATTENDEES) <> 0 Then
 60:             xmlwFile.WriteElementString("RequiredAttendees", gstrConflictingItem)
             End If
-            If (intMask And 64) <> 0 Then
+            If (intMask And QL_CALDATA_OPT_ATTENDEES) <> 0 Then
 70:             xmlwFile.WriteElementString("OptionalAttendees", gstrConflictingItem)
             End If
-            If (intMask And 128) <> 0 Then
+            If (intMask And QL_CALDATA_RECURRING) <> 0 Then
 80:             xmlwFile.WriteElementString("Recurring", gstrConflictingItem)
             End If
-            If (intMask And 256) <> 0 Then
+            If (intMask And QL_CALDATA_BUSY_STATUS) <> 0 Then
 90:             Select Case itmAppointment.BusyStatus
                     Case OlBusyStatus.olBusy
                         strTempItem = gstrBSBusy
@@ -743,7 +743,7 @@ ExitFunction:
                 End Select
                 xmlwFile.WriteElementString("BusyStatus", strTempItem)
             End If
-            If (intMask And 512) <> 0 Then
+            If (intMask And QL_CALDATA_BODY) <> 0 Then
 100:            xmlwFile.WriteElementString("Body", gstrConflictingItem)
             End If
 
@@ -911,22 +911,22 @@ ExitFunction:
             xmlwFile.WriteElementString("Folder", strFolderPath)
 
             'write out the various fields of the contact
-            If (intMask And 1) <> 0 Then
+            If (intMask And QL_CONDATA_FULL_NAME) <> 0 Then
                 ' Bit 1 writes both FullName and FileAs.
                 xmlwFile.WriteElementString("FullName", itmContact.FullName)
                 xmlwFile.WriteElementString("FileAs", itmContact.FileAs)
             End If
-            If (intMask And 2) <> 0 Then xmlwFile.WriteElementString("BusinessTelephoneNumber", itmContact.BusinessTelephoneNumber)
+            If (intMask And QL_CONDATA_BUS_PHONE) <> 0 Then xmlwFile.WriteElementString("BusinessTelephoneNumber", itmContact.BusinessTelephoneNumber)
             ' Only the first e-mail address is written.
-            If (intMask And 4) <> 0 Then xmlwFile.WriteElementString("EmailAddress", itmContact.Email1Address)
-            If (intMask And 8) <> 0 Then xmlwFile.WriteElementString("MobileTelephoneNumber", itmContact.MobileTelephoneNumber)
-            If (intMask And 16) <> 0 Then xmlwFile.WriteElementString("PagerNumber", itmContact.PagerNumber)
-            If (intMask And 32) <> 0 Then xmlwFile.WriteElementString("HomeTelephoneNumber", itmContact.HomeTelephoneNumber)
-            If (intMask And 64) <> 0 Then xmlwFile.WriteElementString("CompanyName", itmContact.CompanyName)
-            If (intMask And 128) <> 0 Then xmlwFile.WriteElementString("BusinessAddress", itmContact.BusinessAddress)
-            If (intMask And 256) <> 0 Then xmlwFile.WriteElementString("BusinessFaxNumber", itmContact.BusinessFaxNumber)
-            If (intMask And 512) <> 0 Then xmlwFile.WriteElementString("HomeAddress", itmContact.HomeAddress)
-            If (intMask And 1024) <> 0 Then xmlwFile.WriteElementString("HomeFaxNumber", itmContact.HomeFaxNumber)
+            If (intMask And QL_CONDATA_EMAIL) <> 0 Then xmlwFile.WriteElementString("EmailAddress", itmContact.Email1Address)
+            If (intMask And QL_CONDATA_MOB_PHONE) <> 0 Then xmlwFile.WriteElementString("MobileTelephoneNumber", itmContact.MobileTelephoneNumber)
+            If (intMask And QL_CONDATA_PAGER) <> 0 Then xmlwFile.WriteElementString("PagerNumber", itmContact.PagerNumber)
+            If (intMask And QL_CONDATA_HOME_PHONE) <> 0 Then xmlwFile.WriteElementString("HomeTelephoneNumber", itmContact.HomeTelephoneNumber)
+            If (intMask And QL_CONDATA_COMPANY) <> 0 Then xmlwFile.WriteElementString("CompanyName", itmContact.CompanyName)
+            If (intMask And QL_CONDATA_BUS_ADDR) <> 0 Then xmlwFile.WriteElementString("BusinessAddress", itmContact.BusinessAddress)
+            If (intMask And QL_CONDATA_BUS_FAX) <> 0 Then xmlwFile.WriteElementString("BusinessFaxNumber", itmContact.BusinessFaxNumber)
+            If (intMask And QL_CONDATA_HOME_ADDR) <> 0 Then xmlwFile.WriteElementString("HomeAddress", itmContact.HomeAddress)
+            If (intMask And QL_CONDATA_HOME_FAX) <> 0 Then xmlwFile.WriteElementString("HomeFaxNumber", itmContact.HomeFaxNumber)
 
             'close the contact
             xmlwFile.WriteEndElement()
@@ -1026,7 +1026,7 @@ ExitFunction:
                 If Not itmTaskItem Is Nothing Then
                     ' The code treats this date as "no due date" (the writer emits gstrDDNone for
                     ' it). Such tasks are written without checking the date window.
-                    If itmTaskItem.DueDate = CDate("1/1/4501") Then
+                    If itmTaskItem.DueDate = CDate(NULL_DATE) Then
                         QLWriteXMLTaskItem(xtwXMLOutfile, itmTaskItem, fldTasks.FolderPath)
                         intTaskItems = intTaskItems + 1
                     Else
@@ -1122,13 +1122,13 @@ ExitFunction:
             xmlwFile.WriteElementString("Folder", strFolderPath)
 
             'write basic info
-            If (intMask And 1) <> 0 Then xmlwFile.WriteElementString("Subject", itmTask.Subject)
+            If (intMask And QL_TSKDATA_SUBJECT) <> 0 Then xmlwFile.WriteElementString("Subject", itmTask.Subject)
 
             'process the DueDate
-            If (intMask And 2) <> 0 Then
+            If (intMask And QL_TSKDATA_DUE_DATE) <> 0 Then
                 ' The same no-due-date value as in the gather loop; it is written as gstrDDNone
                 ' instead of a date.
-                If itmTask.DueDate = CDate("1/1/4501") Then
+                If itmTask.DueDate = CDate(NULL_DATE) Then
                     xmlwFile.WriteElementString("DueDate", gstrDDNone)
                 Else
                     ' DueDate is written as a date only, with no time.
@@ -1137,7 +1137,7 @@ ExitFunction:
             End If
 
             'process the status
-            If (intMask And 4) <> 0 Then
+            If (intMask And QL_TSKDATA_STATUS) <> 0 Then
                 Select Case itmTask.Status
                     Case OlTaskStatus.olTaskComplete
                         strTempItem = gstrTSComplete
@@ -1156,7 +1156,7 @@ ExitFunction:
             End If
 
             'and now the priority
-            If (intMask And 8) <> 0 Then
+            If (intMask And QL_TSKDATA_PRIORITY) <> 0 Then
                 Select Case itmTask.Importance
                     Case OlImportance.olImportanceHigh
                         strTempItem = gstrISHigh
@@ -1178,7 +1178,7 @@ ExitFunction:
             End If
 
             'write the body
-            If (intMask And 16) <> 0 Then xmlwFile.WriteElementString("Body", itmTask.Body)
+            If (intMask And QL_TSKDATA_BODY) <> 0 Then xmlwFile.WriteElementString("Body", itmTask.Body)
 
             'close the task
             xmlwFile.WriteEndElement()

@@ -88,9 +88,9 @@ Public Class QLAdvanced
                 ' masked value is always a multiple of 16, so CInt never rounds. Once the page has
                 ' been visited, the pending value is shown so that reopening reflects the unsaved
                 ' choice.
-                intRefrFreq = CInt((gdwPendingSettings And 48) / 16)
+                intRefrFreq = CInt((gdwPendingSettings And QL_SETTINGS_COLLECTION) / 16)
             Else
-                intRefrFreq = CInt((gdwSettings And 48) / 16)
+                intRefrFreq = CInt((gdwSettings And QL_SETTINGS_COLLECTION) / 16)
             End If
             ' A value of 0 checks no button here, so the designer default (Manual) stays selected.
             If intRefrFreq = 1 Then
@@ -193,15 +193,15 @@ Public Class QLAdvanced
 
                 '-- Verify that all required data files are present
                 '-- If not, we must force a Gather
-                If (((gdwSettings And 2) = 2) _
+                If (((gdwSettings And QL_SETTINGS_CALENDAR_ENABLED) = QL_SETTINGS_CALENDAR_ENABLED) _
                         And (IO.File.Exists(gstrTempSyviTorDir & "\" & "Calendar.XML") = False)) Then
                     blnDataFilesMissing = True
                 End If
-                If (((gdwSettings And 4) = 4) _
+                If (((gdwSettings And QL_SETTINGS_CONTACTS_ENABLED) = QL_SETTINGS_CONTACTS_ENABLED) _
                         And (IO.File.Exists(gstrTempSyviTorDir & "\" & "Contacts.XML") = False)) Then
                     blnDataFilesMissing = True
                 End If
-                If (((gdwSettings And 8) = 8) _
+                If (((gdwSettings And QL_SETTINGS_TASKS_ENABLED) = QL_SETTINGS_TASKS_ENABLED) _
                         And (IO.File.Exists(gstrTempSyviTorDir & "\" & "Tasks.XML") = False)) Then
                     blnDataFilesMissing = True
                 End If
@@ -259,7 +259,7 @@ Public Class QLAdvanced
             ' Clear bits 4 and 5 before ORing in the new code so that old bits cannot mix in. For
             ' example, Startup gives 2 * 16 = 32. If no button were checked, the field would be
             ' left as 0. Only the pending settings change here, and gdwSettings is untouched.
-            gdwPendingSettings = gdwPendingSettings And (Not 48)
+            gdwPendingSettings = gdwPendingSettings And (Not QL_SETTINGS_COLLECTION)
             intRefrFreq = intRefrFreq * 16
             gdwPendingSettings = gdwPendingSettings Or intRefrFreq
 

@@ -41,15 +41,15 @@ Public Class QLProgress
 
             ' Bits 2, 4 and 8 select the calendar, contact and task folders. GetUpperBound(0) + 1
             ' is the number of folders in each list.
-            If gdwSettings And 2 Then
+            If gdwSettings And QL_SETTINGS_CALENDAR_ENABLED Then
                 pbOverall.Maximum += gastrCalendarFolders.GetUpperBound(0) + 1
             End If
 
-            If gdwSettings And 4 Then
+            If gdwSettings And QL_SETTINGS_CONTACTS_ENABLED Then
                 pbOverall.Maximum += gastrContactsFolders.GetUpperBound(0) + 1
             End If
 
-            If gdwSettings And 8 Then
+            If gdwSettings And QL_SETTINGS_TASKS_ENABLED Then
                 pbOverall.Maximum += gastrTasksFolders.GetUpperBound(0) + 1
             End If
 

@@ -52,27 +52,27 @@ Public Class QLSelCalData
                 ' location, &H8 end, &H10 organizer, &H20 required attendees, &H40 optional
                 ' attendees, &H80 recurring, &H100 busy status, &H200 body. For example, &H0B
                 ' ticks start, subject and end only.
-                ckbStartTime.Checked = Globals.gdwPendingCalendarData And &H1
-                ckbSubject.Checked = Globals.gdwPendingCalendarData And &H2
-                ckbLocation.Checked = Globals.gdwPendingCalendarData And &H4
-                ckbEndTime.Checked = Globals.gdwPendingCalendarData And &H8
-                ckbOrganizer.Checked = Globals.gdwPendingCalendarData And &H10
-                ckbReqAttendees.Checked = Globals.gdwPendingCalendarData And &H20
-                ckbOptAttendees.Checked = Globals.gdwPendingCalendarData And &H40
-                ckbRecurring.Checked = Globals.gdwPendingCalendarData And &H80
-                ckbBusyStatus.Checked = Globals.gdwPendingCalendarData And &H100
-                ckbBody.Checked = Globals.gdwPendingCalendarData And &H200
+                ckbStartTime.Checked = Globals.gdwPendingCalendarData And QL_CALDATA_START_TIME
+                ckbSubject.Checked = Globals.gdwPendingCalendarData And QL_CALDATA_SUBJECT
+                ckbLocation.Checked = Globals.gdwPendingCalendarData And QL_CALDATA_LOCATION
+                ckbEndTime.Checked = Globals.gdwPendingCalendarData And QL_CALDATA_END_TIME
+                ckbOrganizer.Checked = Globals.gdwPendingCalendarData And QL_CALDATA_ORGANIZER
+                ckbReqAttendees.Checked = Globals.gdwPendingCalendarData And QL_CALDATA_REQ_ATTENDEES
+                ckbOptAttendees.Checked = Globals.gdwPendingCalendarData And QL_CALDATA_OPT_ATTENDEES
+                ckbRecurring.Checked = Globals.gdwPendingCalendarData And QL_CALDATA_RECURRING
+                ckbBusyStatus.Checked = Globals.gdwPendingCalendarData And QL_CALDATA_BUSY_STATUS
+                ckbBody.Checked = Globals.gdwPendingCalendarData And QL_CALDATA_BODY
             Else
-                ckbStartTime.Checked = Globals.gdwCalendarData And &H1
-                ckbSubject.Checked = Globals.gdwCalendarData And &H2
-                ckbLocation.Checked = Globals.gdwCalendarData And &H4
-                ckbEndTime.Checked = Globals.gdwCalendarData And &H8
-                ckbOrganizer.Checked = Globals.gdwCalendarData And &H10
-                ckbReqAttendees.Checked = Globals.gdwCalendarData And &H20
-                ckbOptAttendees.Checked = Globals.gdwCalendarData And &H40
-                ckbRecurring.Checked = Globals.gdwCalendarData And &H80
-                ckbBusyStatus.Checked = Globals.gdwCalendarData And &H100
-                ckbBody.Checked = Globals.gdwCalendarData And &H200
+                ckbStartTime.Checked = Globals.gdwCalendarData And QL_CALDATA_START_TIME
+                ckbSubject.Checked = Globals.gdwCalendarData And QL_CALDATA_SUBJECT
+                ckbLocation.Checked = Globals.gdwCalendarData And QL_CALDATA_LOCATION
+                ckbEndTime.Checked = Globals.gdwCalendarData And QL_CALDATA_END_TIME
+                ckbOrganizer.Checked = Globals.gdwCalendarData And QL_CALDATA_ORGANIZER
+                ckbReqAttendees.Checked = Globals.gdwCalendarData And QL_CALDATA_REQ_ATTENDEES
+                ckbOptAttendees.Checked = Globals.gdwCalendarData And QL_CALDATA_OPT_ATTENDEES
+                ckbRecurring.Checked = Globals.gdwCalendarData And QL_CALDATA_RECURRING
+                ckbBusyStatus.Checked = Globals.gdwCalendarData And QL_CALDATA_BUSY_STATUS
+                ckbBody.Checked = Globals.gdwCalendarData And QL_CALDATA_BODY
             End If
 
         Catch
@@ -98,52 +98,52 @@ Public Class QLSelCalData
             ' The word starts at zero, so every unticked box leaves its bit clear rather than
             ' keeping an old value.
             If ckbStartTime.Checked = True Then
-                ndwPending = ndwPending Or &H1
+                ndwPending = ndwPending Or QL_CALDATA_START_TIME
 
             End If
 
             If ckbSubject.Checked = True Then
-                ndwPending = ndwPending Or &H2
+                ndwPending = ndwPending Or QL_CALDATA_SUBJECT
 
             End If
 
             If ckbLocation.Checked = True Then
-                ndwPending = ndwPending Or &H4
+                ndwPending = ndwPending Or QL_CALDATA_LOCATION
 
             End If
 
             If ckbEndTime.Checked = True Then
-                ndwPending = ndwPending Or &H8
+                ndwPending = ndwPending Or QL_CALDATA_END_TIME
 
             End If
 
             If ckbOrganizer.Checked = True Then
-                ndwPending = ndwPending Or &H10
+                ndwPending = ndwPending Or QL_CALDATA_ORGANIZER
 
             End If
 
             If ckbReqAttendees.Checked = True Then
-                ndwPending = ndwPending Or &H20
+                ndwPending = ndwPending Or QL_CALDATA_REQ_ATTENDEES
 
             End If
 
             If ckbOptAttendees.Checked = True Then
-                ndwPending = ndwPending Or &H40
+                ndwPending = ndwPending Or QL_CALDATA_OPT_ATTENDEES
 
             End If
 
             If ckbRecurring.Checked = True Then
-                ndwPending = ndwPending Or &H80
+                ndwPending = ndwPending Or QL_CALDATA_RECURRING
 
             End If
 
             If ckbBusyStatus.Checked = True Then
-                ndwPending = ndwPending Or &H100
+                ndwPending = ndwPending Or QL_CALDATA_BUSY_STATUS
 
             End If
 
             If ckbBody.Checked = True Then
-                ndwPending = ndwPending Or &H200
+                ndwPending = ndwPending Or QL_CALDATA_BODY
 
             End If
 

@@ -69,35 +69,35 @@ Public Class QLSelConData
             If gblnSelConDataVisited = blnVisited Then
                 ' Check check boxes per global section data.
                 ' Keep check box settings as global selection data.
-                Me.ckbFullName.Checked = (gdwPendingContactsData And 1)
+                Me.ckbFullName.Checked = (gdwPendingContactsData And QL_CONDATA_FULL_NAME)
                 ' With Option Strict Off, the masked Integer becomes a Boolean, so any nonzero
                 ' result checks the box. With data 6, And 2 gives 2 and the box is checked.
-                Me.ckbBusPhone.Checked = (gdwPendingContactsData And 2)
-                Me.ckbEMail.Checked = (gdwPendingContactsData And 4)
-                Me.ckbMobPhone.Checked = (gdwPendingContactsData And 8)
-                Me.ckbPager.Checked = (gdwPendingContactsData And 16)
-                Me.ckbHomePhone.Checked = (gdwPendingContactsData And 32)
-                Me.ckbCompany.Checked = (gdwPendingContactsData And 64)
-                Me.ckbBusAddress.Checked = (gdwPendingContactsData And 128)
-                Me.ckbBusFax.Checked = (gdwPendingContactsData And 256)
-                Me.ckbHomeAddress.Checked = (gdwPendingContactsData And 512)
-                Me.ckbHomeFax.Checked = (gdwPendingContactsData And 1024)
+                Me.ckbBusPhone.Checked = (gdwPendingContactsData And QL_CONDATA_BUS_PHONE)
+                Me.ckbEMail.Checked = (gdwPendingContactsData And QL_CONDATA_EMAIL)
+                Me.ckbMobPhone.Checked = (gdwPendingContactsData And QL_CONDATA_MOB_PHONE)
+                Me.ckbPager.Checked = (gdwPendingContactsData And QL_CONDATA_PAGER)
+                Me.ckbHomePhone.Checked = (gdwPendingContactsData And QL_CONDATA_HOME_PHONE)
+                Me.ckbCompany.Checked = (gdwPendingContactsData And QL_CONDATA_COMPANY)
+                Me.ckbBusAddress.Checked = (gdwPendingContactsData And QL_CONDATA_BUS_ADDR)
+                Me.ckbBusFax.Checked = (gdwPendingContactsData And QL_CONDATA_BUS_FAX)
+                Me.ckbHomeAddress.Checked = (gdwPendingContactsData And QL_CONDATA_HOME_ADDR)
+                Me.ckbHomeFax.Checked = (gdwPendingContactsData And QL_CONDATA_HOME_FAX)
             Else
                 ' Check check boxes per global section data.
                 ' Keep check box settings as global selection data.
-                Me.ckbFullName.Checked = (gdwContactsData And 1)
+                Me.ckbFullName.Checked = (gdwContactsData And QL_CONDATA_FULL_NAME)
                 ' Until OK has set the visited flag, the saved data sets the boxes, using the same
                 ' masks as the pending branch.
-                Me.ckbBusPhone.Checked = (gdwContactsData And 2)
-                Me.ckbEMail.Checked = (gdwContactsData And 4)
-                Me.ckbMobPhone.Checked = (gdwContactsData And 8)
-                Me.ckbPager.Checked = (gdwContactsData And 16)
-                Me.ckbHomePhone.Checked = (gdwContactsData And 32)
-                Me.ckbCompany.Checked = (gdwContactsData And 64)
-                Me.ckbBusAddress.Checked = (gdwContactsData And 128)
-                Me.ckbBusFax.Checked = (gdwContactsData And 256)
-                Me.ckbHomeAddress.Checked = (gdwContactsData And 512)
-                Me.ckbHomeFax.Checked = (gdwContactsData And 1024)
+                Me.ckbBusPhone.Checked = (gdwContactsData And QL_CONDATA_BUS_PHONE)
+                Me.ckbEMail.Checked = (gdwContactsData And QL_CONDATA_EMAIL)
+                Me.ckbMobPhone.Checked = (gdwContactsData And QL_CONDATA_MOB_PHONE)
+                Me.ckbPager.Checked = (gdwContactsData And QL_CONDATA_PAGER)
+                Me.ckbHomePhone.Checked = (gdwContactsData And QL_CONDATA_HOME_PHONE)
+                Me.ckbCompany.Checked = (gdwContactsData And QL_CONDATA_COMPANY)
+                Me.ckbBusAddress.Checked = (gdwContactsData And QL_CONDATA_BUS_ADDR)
+                Me.ckbBusFax.Checked = (gdwContactsData And QL_CONDATA_BUS_FAX)
+                Me.ckbHomeAddress.Checked = (gdwContactsData And QL_CONDATA_HOME_ADDR)
+                Me.ckbHomeFax.Checked = (gdwContactsData And QL_CONDATA_HOME_FAX)
             End If
         Catch
             ' After a failure, boxes not yet restored keep the designer default, which is checked.
@@ -127,17 +127,17 @@ Public Class QLSelConData
 
             ' Pending data is reset to 0 first, so unticked items lose their bit. All eleven
             ' ticked gives 2047. Each value here must match its mask in QLSelConData_Load.
-            If Me.ckbFullName.Checked Then gdwPendingContactsData = gdwPendingContactsData Or 1
-            If Me.ckbBusPhone.Checked Then gdwPendingContactsData = gdwPendingContactsData Or 2
-            If Me.ckbEMail.Checked Then gdwPendingContactsData = gdwPendingContactsData Or 4
-            If Me.ckbMobPhone.Checked Then gdwPendingContactsData = gdwPendingContactsData Or 8
-            If Me.ckbPager.Checked Then gdwPendingContactsData = gdwPendingContactsData Or 16
-            If Me.ckbHomePhone.Checked Then gdwPendingContactsData = gdwPendingContactsData Or 32
-            If Me.ckbCompany.Checked Then gdwPendingContactsData = gdwPendingContactsData Or 64
-            If Me.ckbBusAddress.Checked Then gdwPendingContactsData = gdwPendingContactsData Or 128
-            If Me.ckbBusFax.Checked Then gdwPendingContactsData = gdwPendingContactsData Or 256
-            If Me.ckbHomeAddress.Checked Then gdwPendingContactsData = gdwPendingContactsData Or 512
-            If Me.ckbHomeFax.Checked Then gdwPendingContactsData = gdwPendingContactsData Or 1024
+            If Me.ckbFullName.Checked Then gdwPendingContactsData = gdwPendingContactsData Or QL_CONDATA_FULL_NAME
+            If Me.ckbBusPhone.Checked Then gdwPendingContactsData = gdwPendingContactsData Or QL_CONDATA_BUS_PHONE
+            If Me.ckbEMail.Checked Then gdwPendingContactsData = gdwPendingContactsData Or QL_CONDATA_EMAIL
+            If Me.ckbMobPhone.Checked Then gdwPendingContactsData = gdwPendingContactsData Or QL_CONDATA_MOB_PHONE
+            If Me.ckbPager.Checked Then gdwPendingContactsData = gdwPendingContactsData Or QL_CONDATA_PAGER
+            If Me.ckbHomePhone.Checked Then gdwPendingContactsData = gdwPendingContactsData Or QL_CONDATA_HOME_PHONE
+            If Me.ckbCompany.Checked Then gdwPendingContactsData = gdwPendingContactsData Or QL_CONDATA_COMPANY
+            If Me.ckbBusAddress.Checked Then gdwPendingContactsData = gdwPendingContactsData Or QL_CONDATA_BUS_ADDR
+            If Me.ckbBusFax.Checked Then gdwPendingContactsData = gdwPendingContactsData Or QL_CONDATA_BUS_FAX
+            If Me.ckbHomeAddress.Checked Then gdwPendingContactsData = gdwPendingContactsData Or QL_CONDATA_HOME_ADDR
+            If Me.ckbHomeFax.Checked Then gdwPendingContactsData = gdwPendingContactsData Or QL_CONDATA_HOME_FAX
 
             ' Setting the flag makes the next Load show these pending bits instead of the saved
             ' data.

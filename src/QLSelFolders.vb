@@ -212,7 +212,7 @@ Public Class QLSelFolders
             End If
             ' Masking with 48 keeps only the 16 and 32 bits, so the test passes only when 16 is
             ' set and 32 is clear. For example, 16 or 17 passes, while 32 or 48 does not.
-            If (intSettings And 48) = 16 Then
+            If (intSettings And QL_SETTINGS_COLLECTION) = QL_SETTINGS_COLLECTION_CONTINUOUS Then
                 Select Case m_iFolderType
                     Case 1 ' calendar
                         QLClearAllEventHandlersByType(1)

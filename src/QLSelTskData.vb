@@ -33,17 +33,17 @@ Public Class QLSelTskData
             ' pre-select the checkboxes
 
             If gblnSelTskDataVisited = True Then
-                Me.ckbSubject.Checked = (gdwPendingTasksData And &H1) <> 0
-                Me.ckbDueDate.Checked = (gdwPendingTasksData And &H2) <> 0
-                Me.ckbStatus.Checked = (gdwPendingTasksData And &H4) <> 0
-                Me.ckbPriority.Checked = (gdwPendingTasksData And &H8) <> 0
-                Me.ckbBody.Checked = (gdwPendingTasksData And &H10) <> 0
+                Me.ckbSubject.Checked = (gdwPendingTasksData And QL_TSKDATA_SUBJECT) <> 0
+                Me.ckbDueDate.Checked = (gdwPendingTasksData And QL_TSKDATA_DUE_DATE) <> 0
+                Me.ckbStatus.Checked = (gdwPendingTasksData And QL_TSKDATA_STATUS) <> 0
+                Me.ckbPriority.Checked = (gdwPendingTasksData And QL_TSKDATA_PRIORITY) <> 0
+                Me.ckbBody.Checked = (gdwPendingTasksData And QL_TSKDATA_BODY) <> 0
             Else
-                Me.ckbSubject.Checked = (gdwTasksData And &H1) <> 0
-                Me.ckbDueDate.Checked = (gdwTasksData And &H2) <> 0
-                Me.ckbStatus.Checked = (gdwTasksData And &H4) <> 0
-                Me.ckbPriority.Checked = (gdwTasksData And &H8) <> 0
-                Me.ckbBody.Checked = (gdwTasksData And &H10) <> 0
+                Me.ckbSubject.Checked = (gdwTasksData And QL_TSKDATA_SUBJECT) <> 0
+                Me.ckbDueDate.Checked = (gdwTasksData And QL_TSKDATA_DUE_DATE) <> 0
+                Me.ckbStatus.Checked = (gdwTasksData And QL_TSKDATA_STATUS) <> 0
+                Me.ckbPriority.Checked = (gdwTasksData And QL_TSKDATA_PRIORITY) <> 0
+                Me.ckbBody.Checked = (gdwTasksData And QL_TSKDATA_BODY) <> 0
             End If
 
         Catch
@@ -61,11 +61,11 @@ Public Class QLSelTskData
             gdwPendingTasksData = 0
             ' Bits must match the ones Load tests: Subject &H1, DueDate &H2, Status &H4, Priority
             ' &H8, Body &H10. Subject, Status and Body give &H15 (21).
-            If ckbSubject.Checked Then gdwPendingTasksData = gdwPendingTasksData Or &H1
-            If ckbDueDate.Checked Then gdwPendingTasksData = gdwPendingTasksData Or &H2
-            If ckbStatus.Checked Then gdwPendingTasksData = gdwPendingTasksData Or &H4
-            If ckbPriority.Checked Then gdwPendingTasksData = gdwPendingTasksData Or &H8
-            If ckbBody.Checked Then gdwPendingTasksData = gdwPendingTasksData Or &H10
+            If ckbSubject.Checked Then gdwPendingTasksData = gdwPendingTasksData Or QL_TSKDATA_SUBJECT
+            If ckbDueDate.Checked Then gdwPendingTasksData = gdwPendingTasksData Or QL_TSKDATA_DUE_DATE
+            If ckbStatus.Checked Then gdwPendingTasksData = gdwPendingTasksData Or QL_TSKDATA_STATUS
+            If ckbPriority.Checked Then gdwPendingTasksData = gdwPendingTasksData Or QL_TSKDATA_PRIORITY
+            If ckbBody.Checked Then gdwPendingTasksData = gdwPendingTasksData Or QL_TSKDATA_BODY
             ' Set only after the mask is built. From then on Load pre-selects from the pending
             ' mask instead of gdwTasksData.
             gblnSelTskDataVisited = True

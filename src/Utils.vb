@@ -72,7 +72,7 @@ Module Utils
 
             ' Bit 64 of Settings controls encryption. The default 127 And 64 = 64 turns it on,
             ' while 63 And 64 = 0 turns it off.
-            gblnUseEncryption = (gdwSettings And 64) <> 0
+            gblnUseEncryption = (gdwSettings And QL_SETTINGS_USE_ENCRYPTION) <> 0
 
             For intIndex = gastrCalendarFolders.GetLowerBound(0) To _
                             gastrCalendarFolders.GetUpperBound(0)

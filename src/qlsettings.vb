@@ -121,7 +121,7 @@ Public Class QLSettings
 
                 'in case the dialog is called for the first time we must initialize the pending settings to the
                 'settings in the registry
-                gdwPendingSettings = gdwSettings And (Not &H30)
+                gdwPendingSettings = gdwSettings And (Not QL_SETTINGS_COLLECTION)
                 ' ReDim to (0) leaves one-element arrays, not empty ones. With all the visited
                 ' flags False, Apply leaves every committed folder list and data mask as it was.
                 ReDim gastrPendingCalendarFolders(0)
@@ -145,23 +145,23 @@ Public Class QLSettings
                 ' handlers neither rewrite gdwSettings nor reset event handlers.
                 m_blnLoading = True
 
-                If (gdwSettings And 1) <> 0 Then 'is QL enabled
+                If (gdwSettings And QL_SETTINGS_PIM_ENABLED) <> 0 Then 'is QL enabled
                     ckbEnableQL.Checked = True
-                    If (gdwSettings And 2) <> 0 Then 'is QL Calendar enabled
+                    If (gdwSettings And QL_SETTINGS_CALENDAR_ENABLED) <> 0 Then 'is QL Calendar enabled
                         ckbEnableCalendar.Checked = True
                         QLCEnableDisableCalendar(True)
                     Else
                         ckbEnableCalendar.Checked = False
                         QLCEnableDisableCalendar(False)
                     End If
-                    If (gdwSettings And 4) <> 0 Then 'is QL Contacts enabled
+                    If (gdwSettings And QL_SETTINGS_CONTACTS_ENABLED) <> 0 Then 'is QL Contacts enabled
                         ckbEnableContacts.Checked = True
                         QLCEnableDisableContacts(True)
                     Else
                         ckbEnableContacts.Checked = False
                         QLCEnableDisableContacts(False)
                     End If
-                    If (gdwSettings And 8) <> 0 Then 'is QL Tasks enabled
+                    If (gdwSettings And QL_SETTINGS_TASKS_ENABLED) <> 0 Then 'is QL Tasks enabled
                         ckbEnableTasks.Checked = True
                         QLCEnableDisableTasks(True)
                     Else
@@ -180,21 +180,21 @@ Public Class QLSettings
                     ' out, so turning QuickLook back on restores them. Erase stays available so
                     ' data already copied to the card can still be removed.
                     ckbEnableQL.Checked = False
-                    If (gdwSettings And 2) <> 0 Then 'is QL Calendar enabled
+                    If (gdwSettings And QL_SETTINGS_CALENDAR_ENABLED) <> 0 Then 'is QL Calendar enabled
                         ckbEnableCalendar.Checked = True
                     Else
                         ckbEnableCalendar.Checked = False
                     End If
                     ckbEnableCalendar.Enabled = False
                     QLCEnableDisableCalendar(False)
-                    If (gdwSettings And 4) <> 0 Then 'is QL Contacts enabled
+                    If (gdwSettings And QL_SETTINGS_CONTACTS_ENABLED) <> 0 Then 'is QL Contacts enabled
                         ckbEnableContacts.Checked = True
                     Else
                         ckbEnableContacts.Checked = False
                     End If
                     ckbEnableContacts.Enabled = False
                     QLCEnableDisableContacts(False)
-                    If (gdwSettings And 8) <> 0 Then 'is QL Tasks enabled
+                    If (gdwSettings And QL_SETTINGS_TASKS_ENABLED) <> 0 Then 'is QL Tasks enabled
                         ckbEnableTasks.Checked = True
                     Else
                         ckbEnableTasks.Checked = False
@@ -234,27 +234,27 @@ Public Class QLSettings
 
             'which data is enabled
             If ckbEnableQL.Checked Then
-                gdwSettings = gdwSettings Or 1
+                gdwSettings = gdwSettings Or QL_SETTINGS_PIM_ENABLED
             Else
-                gdwSettings = gdwSettings And (Not 1)
+                gdwSettings = gdwSettings And (Not QL_SETTINGS_PIM_ENABLED)
             End If
 
             If ckbEnableCalendar.Checked Then
-                gdwSettings = gdwSettings Or 2
+                gdwSettings = gdwSettings Or QL_SETTINGS_CALENDAR_ENABLED
             Else
-                gdwSettings = gdwSettings And (Not 2)
+                gdwSettings = gdwSettings And (Not QL_SETTINGS_CALENDAR_ENABLED)
             End If
 
             If ckbEnableContacts.Checked Then
-                gdwSettings = gdwSettings Or 4
+                gdwSettings = gdwSettings Or QL_SETTINGS_CONTACTS_ENABLED
             Else
-                gdwSettings = gdwSettings And (Not 4)
+                gdwSettings = gdwSettings And (Not QL_SETTINGS_CONTACTS_ENABLED)
             End If
 
             If ckbEnableTasks.Checked Then
-                gdwSettings = gdwSettings Or 8
+                gdwSettings = gdwSettings Or QL_SETTINGS_TASKS_ENABLED
             Else
-                gdwSettings = gdwSettings And (Not 8)
+                gdwSettings = gdwSettings And (Not QL_SETTINGS_TASKS_ENABLED)
             End If
 
             'Calendar days before/after
@@ -270,8 +270,8 @@ Public Class QLSettings
             ' replaced wholesale from the pending value.
             If gblnAdvancedVisited = kblnTrue Then
                 'which data is displayed in the Owner field
-                gdwSettings = gdwSettings And (Not &H30)
-                gdwSettings = gdwSettings Or (gdwPendingSettings And &H30)
+                gdwSettings = gdwSettings And (Not QL_SETTINGS_COLLECTION)
+                gdwSettings = gdwSettings Or (gdwPendingSettings And QL_SETTINGS_COLLECTION)
             End If
 
             If gblnSelCalFoldersVisited = kblnTrue Then
@@ -311,7 +311,7 @@ Public Class QLSettings
             ' Resetting the staged state after saving makes the next sub-dialog start from the
             ' committed values, as Load does.
             gdwPendingSettings = gdwSettings
-            gdwPendingSettings = gdwPendingSettings And (Not &H30)
+            gdwPendingSettings = gdwPendingSettings And (Not QL_SETTINGS_COLLECTION)
             ReDim gastrPendingCalendarFolders(0)
             ReDim gastrPendingCalendarFolderIDs(0)
             ReDim gastrPendingContactsFolders(0)
@@ -431,23 +431,23 @@ Public Class QLSettings
                 If ckbEnableCalendar.Checked Then
                     ' Unlike the other settings, this bit goes into gdwSettings at once, before
                     ' Apply, so the &H30 test just below already sees the new state.
-                    gdwSettings = gdwSettings Or 2
+                    gdwSettings = gdwSettings Or QL_SETTINGS_CALENDAR_ENABLED
                     btnCollectNow.Enabled = True
                     ' Handlers are reset only when the &H30 field equals exactly &H10, meaning bit
                     ' &H10 is set and &H20 is clear. Clear runs before Set, so type 1 is
                     ' registered from scratch rather than on top of an existing set.
-                    If (gdwSettings And &H30) = &H10 Then
+                    If (gdwSettings And QL_SETTINGS_COLLECTION) = QL_SETTINGS_COLLECTION_CONTINUOUS Then
                         QLClearAllEventHandlersByType(1)
                         QLSetAllEventHandlersByType(1)
                     End If
                 Else
-                    gdwSettings = gdwSettings And (Not 2)
+                    gdwSettings = gdwSettings And (Not QL_SETTINGS_CALENDAR_ENABLED)
                     ' Collect Now is disabled only once all three data types are unchecked.
                     If ckbEnableContacts.Checked = False And _
                        ckbEnableTasks.Checked = False Then
                         btnCollectNow.Enabled = False
                     End If
-                    If (gdwSettings And &H30) = &H10 Then
+                    If (gdwSettings And QL_SETTINGS_COLLECTION) = QL_SETTINGS_COLLECTION_CONTINUOUS Then
                         QLClearAllEventHandlersByType(1)
                     End If
                 End If
@@ -591,19 +591,19 @@ Public Class QLSettings
             If m_blnLoading = False Then
                 QLCEnableDisableContacts(ckbEnableContacts.Checked)
                 If ckbEnableContacts.Checked Then
-                    gdwSettings = gdwSettings Or 4
+                    gdwSettings = gdwSettings Or QL_SETTINGS_CONTACTS_ENABLED
                     btnCollectNow.Enabled = True
-                    If (gdwSettings And &H30) = &H10 Then
+                    If (gdwSettings And QL_SETTINGS_COLLECTION) = QL_SETTINGS_COLLECTION_CONTINUOUS Then
                         QLClearAllEventHandlersByType(2)
                         QLSetAllEventHandlersByType(2)
                     End If
                 Else
-                    gdwSettings = gdwSettings And (Not 4)
+                    gdwSettings = gdwSettings And (Not QL_SETTINGS_CONTACTS_ENABLED)
                     If ckbEnableCalendar.Checked = False And _
                        ckbEnableTasks.Checked = False Then
                         btnCollectNow.Enabled = False
                     End If
-                    If (gdwSettings And &H30) = &H10 Then
+                    If (gdwSettings And QL_SETTINGS_COLLECTION) = QL_SETTINGS_COLLECTION_CONTINUOUS Then
                         QLClearAllEventHandlersByType(2)
                     End If
                 End If
@@ -647,19 +647,19 @@ Public Class QLSettings
             If m_blnLoading = False Then
                 QLCEnableDisableTasks(ckbEnableTasks.Checked)
                 If ckbEnableTasks.Checked Then
-                    gdwSettings = gdwSettings Or 8
+                    gdwSettings = gdwSettings Or QL_SETTINGS_TASKS_ENABLED
                     btnCollectNow.Enabled = True
-                    If (gdwSettings And &H30) = &H10 Then
+                    If (gdwSettings And QL_SETTINGS_COLLECTION) = QL_SETTINGS_COLLECTION_CONTINUOUS Then
                         QLClearAllEventHandlersByType(3)
                         QLSetAllEventHandlersByType(3)
                     End If
                 Else
-                    gdwSettings = gdwSettings And (Not 8)
+                    gdwSettings = gdwSettings And (Not QL_SETTINGS_TASKS_ENABLED)
                     If ckbEnableCalendar.Checked = False And _
                        ckbEnableContacts.Checked = False Then
                         btnCollectNow.Enabled = False
                     End If
-                    If (gdwSettings And &H30) = &H10 Then
+                    If (gdwSettings And QL_SETTINGS_COLLECTION) = QL_SETTINGS_COLLECTION_CONTINUOUS Then
                         QLClearAllEventHandlersByType(3)
                     End If
 
