@@ -570,7 +570,7 @@ ExitFunction:
         Const THIS_PROC_WRITES_TO_FILE As Boolean = True
 
         Dim blnStartTagIsWritten As Boolean = False
-        Dim strBlank As String
+        Dim strTempItem As String
         Dim intMask As Integer
 
         QLWriteXMLAppointmentItem = False
@@ -619,18 +619,18 @@ ExitFunction:
             If (intMask And QL_CALDATA_BUSY_STATUS) <> 0 Then
                 Select Case itmAppointment.BusyStatus
                     Case OlBusyStatus.olBusy
-                        strBlank = gstrBSBusy
+                        strTempItem = gstrBSBusy
                     Case OlBusyStatus.olFree
-                        strBlank = gstrBSFree
+                        strTempItem = gstrBSFree
                     Case OlBusyStatus.olOutOfOffice
-                        strBlank = gstrBSOutOfOffice
+                        strTempItem = gstrBSOutOfOffice
                     Case OlBusyStatus.olTentative
-                        strBlank = gstrBSTentative
+                        strTempItem = gstrBSTentative
                     ' Any other OlBusyStatus value maps to gstrBSUnknown.
                     Case Else
-                        strBlank = gstrBSUnknown
+                        strTempItem = gstrBSUnknown
                 End Select
-                xmlwFile.WriteElementString("BusyStatus", strBlank)
+                xmlwFile.WriteElementString("BusyStatus", strTempItem)
             End If
             If (intMask And QL_CALDATA_BODY) <> 0 Then xmlwFile.WriteElementString("Body", itmAppointment.Body)
 
